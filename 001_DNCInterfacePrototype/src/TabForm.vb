@@ -16,6 +16,7 @@ Partial Public Class TabForm
     Dim Users(256) As String
     Dim server_paths(128) As String
     Dim server_names(128) As String
+    Public Machineselected As Integer
 
     Public Sub New()
         InitializeComponent()
@@ -34,4 +35,16 @@ Partial Public Class TabForm
         End Try
     End Sub
 
+    Private Sub TabPage7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+    End Sub
+
+    Private Sub Load_captions()
+    End Sub
+
+    Private Sub read_configs(ByVal index As Integer)
+    End Sub
+
+    Private Sub Break_down_string(ByVal User As String)
+    End Sub
 End Class

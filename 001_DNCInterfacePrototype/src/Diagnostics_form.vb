@@ -1,0 +1,5 @@
+Public Class Diagnostics_form
+    Public MachineSelected As Integer = 0
+    Public MachineNameSelected As String = ""
+
+End Class

@@ -1,0 +1,3 @@
+Public Class Logon_form
+
+End Class

@@ -1,0 +1,3 @@
+Public Class Rename_file_form
+
+End Class

@@ -1,0 +1,3 @@
+Public Class Reorder_form
+
+End Class

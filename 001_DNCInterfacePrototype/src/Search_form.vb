@@ -1,0 +1,3 @@
+Public Class Search_form
+
+End Class
