@@ -2332,7 +2332,7 @@ Public Class PlusClient
                 Loop Until i > 128
                 Read_encrypted_file(fname)
                 Server.Version = File_data(0)
-                Server.Path = ServerPath
+                Server.Path = System.IO.Path.GetFullPath(ServerPath)
                 Server.Language = File_data(2)
                 Server.MaxNumberOfMachines = CType(Val(File_data(3)), UInt16)
                 Server.MaxNumberOfClients = CType(Val(File_data(4)), UInt16)
