@@ -214,7 +214,7 @@ Partial Public Class Manage_files_form
 
             For Each FoundDir In My.Computer.FileSystem.GetDirectories(DirPath)
                 'if FoundDir contains a full path find the last bacslash and get the directory name only
-                lastBackslash = FoundDir.LastIndexOf("\")
+                lastBackslash = Replace(FoundDir, "/", "\").LastIndexOf("\")
                 Node.Nodes.Add(FoundDir.Substring(lastBackslash + 1, FoundDir.Length - lastBackslash - 1))
                 Node.LastNode.Tag = FoundDir 'save full path in Tag property of TreeNode
                 Node.LastNode.ImageIndex = 1
@@ -233,7 +233,7 @@ Partial Public Class Manage_files_form
 
         Dim i As Integer
         Dim Temp_str As String
-        Temp_str = Fname
+        Temp_str = Replace(Fname, "/", "\")
 
         i = InStr(Temp_str, "\")
         ' Keeps the text after the last backslash. A name with no backslash is returned whole.
@@ -269,6 +269,7 @@ Partial Public Class Manage_files_form
         PathToShow = path 'keep a copy so that Listview1_ColumnClick can read the directory file list again
         ListView1.View = View.Details
         ListView1.Columns.Clear()
+        ListView1.ListViewItemSorter = Nothing
         ListView1.Columns.Add(Manage_files_captions(6), 220)
         ListView1.Columns.Add(Manage_files_captions(21), 200)
         ListView1.Items.Clear()
@@ -336,16 +337,16 @@ Partial Public Class Manage_files_form
                 ' Padded to 12 characters, right-aligned, so text order matches numeric order. For
                 ' example, " 1440" gets 7 leading spaces.
                 fileSizeString = Space((12 - Len(fileSizeString))) + fileSizeString  ' add leading spaces
-                ListView1.Items.Add(Base_filename(filearray(j)))
+                Dim Item As ListViewItem = ListView1.Items.Add(Base_filename(filearray(j)))
                 fileLastModified = System.IO.File.GetLastWriteTime(filearray(j))
                 ' Hidden fourth column holding minutes since 1 Jan 1980, used for sorting by date.
                 ' For example, a file written 1 day later gives 1440, and Str adds a leading
                 ' space, giving " 1440".
                 fileLastModifiedString = Str(DateDiff(DateInterval.Minute, begin_date, fileLastModified))
                 fileLastModifiedString = Space((12 - Len(fileLastModifiedString))) + fileLastModifiedString  ' add leading spaces
-                ListView1.Items(j).SubItems.Add(CType(fileLastModified, String))
-                ListView1.Items(j).SubItems.Add(fileSizeString)
-                ListView1.Items(j).SubItems.Add(fileLastModifiedString)
+                Item.SubItems.Add(CType(fileLastModified, String))
+                Item.SubItems.Add(fileSizeString)
+                Item.SubItems.Add(fileLastModifiedString)
             Next j
         End If ' directory exists
         ListView1.EndUpdate()
@@ -811,7 +812,7 @@ Partial Public Class Manage_files_form
             Next Index
             ' Entries hold a start and a length, not a start and an end.
             Tool_break(0, ToolBreakIndex) = RichTextBox1.SelectionStart
-            Tool_break(1, ToolBreakIndex) = RichTextBox1.SelectionLength
+            Tool_break(1, ToolBreakIndex) = Len(RichTextBox1.SelectedText)
             RichTextBox1.SelectionColor = Color.Red
             RichTextBox1.SelectionFont = New Font(myFont.FontFamily, myFont.Size, myStyle)
             RichTextBox1.SelectionLength = 0
@@ -855,7 +856,7 @@ Partial Public Class Manage_files_form
             RichTextBox1.SelectionLength = start
 
             Tool_break(0, ToolBreakIndex) = 0
-            Tool_break(1, ToolBreakIndex) = RichTextBox1.SelectionLength
+            Tool_break(1, ToolBreakIndex) = Len(RichTextBox1.SelectedText)
             RichTextBox1.SelectionColor = Color.Red
             RichTextBox1.SelectionFont = New Font(myFont.FontFamily, myFont.Size, myStyle)
             RichTextBox1.SelectionLength = 0
@@ -917,7 +918,7 @@ Partial Public Class Manage_files_form
         ' SearchFor is read after the modal dialog closes. If it is empty, nothing is searched and
         ' the current selection stays as it is.
         If SearchFor <> "" Then
-            RichTextBox1.Find(SearchFor)
+            If RichTextBox1.Find(SearchFor) >= 0 Then RichTextBox1.Select(RichTextBox1.Find(SearchFor), Len(SearchFor))
         End If
         RichTextBox1.Focus()
         ' Set after Find, so the next Keep After works from the found text.
