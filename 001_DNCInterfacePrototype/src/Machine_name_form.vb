@@ -1,0 +1,3 @@
+Public Class Machine_name_form
+
+End Class
