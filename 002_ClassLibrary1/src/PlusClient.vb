@@ -125,7 +125,7 @@ Public Class PlusClient
     Public Event Server_error_log_changed()
     Public Event MessageToClient(ByVal Message As String)
 
-    Private TempReader As System.IO.StreamReader
+    <ThreadStatic()> Private Shared TempReader As System.IO.StreamReader
     Private TempWriter As System.IO.StreamWriter
     Private File_data(128) As String
     Private BCrypt1(1024) As Byte

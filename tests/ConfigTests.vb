@@ -1,0 +1,178 @@
+Public Class ConfigTests
+
+    Private Function OpenConfig() As TabForm
+        Dim Main As Form1 = LogOn()
+        Dim Tab As TabForm = DNC_Interface_Prototype.My.MyProject.Forms.TabForm
+        Main.MachineSelected = 1
+        Main.cmdConfig.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Main.cmdConfig, {EventArgs.Empty})
+        WaitUntil(Function() Tab.Visible)
+        Return Tab
+    End Function
+
+    ''' <summary>
+    ''' Stands for a message box: TestSupport's timer closes it, and Action then runs inside that
+    ''' timer's tick, where the timer cannot tick again and close a box before it is answered.
+    ''' </summary>
+    Private Class MessageBoxForm
+        Inherits Form
+        Private msgbox_text As String = "(Yes)"
+    End Class
+
+    ''' <summary>
+    ''' Runs Action answering Yes to each message box it raises; their texts go to Messages.
+    ''' </summary>
+    Private Sub WithYes(ByVal Action As Action)
+        Dim Trigger As New MessageBoxForm
+        Dim Answer As New Timer With {.Interval = 1}
+        AddHandler Answer.Tick, Sub()
+                                    For Each F As Form In OpenForms()
+                                        If F.Visible And F.GetType().FullName = "System.Windows.Forms.MessageBox+MessageBoxForm" Then
+                                            Messages.Add(CStr(F.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(F)))
+                                            F.DialogResult = DialogResult.Yes
+                                        End If
+                                    Next
+                                End Sub
+        AddHandler Trigger.FormClosed, Sub()
+                                           Answer.Start()
+                                           Action()
+                                           Answer.Stop()
+                                       End Sub
+        Trigger.Show()
+        WaitUntil(Function() Trigger.IsDisposed)
+        Messages.Remove("(Yes)")
+    End Sub
+
+    Private Function Lines(ByVal Server As StandIn, ByVal Name As String) As String()
+        Return IO.File.ReadAllLines(Server.Path(Name))
+    End Function
+
+    <Fact>
+    Public Sub ASettingOfEachKindIsAppliedAndTheRestKept()
+        Using Server As New StandIn("M1", "M2")
+            OnUiThread(Sub()
+                           Dim Tab As TabForm = OpenConfig()
+                           Dim Expected() As String = Lines(Server, "PC-DNC Plus COM port settings for M1")
+                           Tab.Baud_lst.SelectedIndex = 5
+                           Tab.RadioButton2.Checked = True
+                           Tab.CheckBox1.Checked = True
+                           Tab.TextBox4.Text = "12"
+                           Tab.TextBox68.Text = "/a" & vbCrLf & "/b"
+                           Tab.Apply_button.PerformClick()
+                           Expected(1) = "BAUD6"
+                           Expected(4) = "2"
+                           Expected(10) = "YES"
+                           Expected(15) = "12"
+                           Assert.Equal(Expected, Lines(Server, "PC-DNC Plus COM port settings for M1"))
+                           Assert.Equal("/a,/b", Lines(Server, "Directory list for M1")(1))
+                           Assert.Equal(Lines(Server, "Command list for M2"), Lines(Server, "Command list for M1"))
+                           Tab.IO_device_lst.SelectedIndex = 1
+                           Tab.IO_device_lst.SelectedIndex = 0
+                           Assert.Equal({"9600", "True", "True", "12", "/b"}, {Tab.Baud_lst.Text, Tab.RadioButton2.Checked.ToString(), Tab.CheckBox1.Checked.ToString(), Tab.TextBox4.Text, Tab.TextBox68.Lines(1)})
+                           Assert.Empty(Messages)
+                       End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ChoosingAnotherMachineAsksToSaveTheChangedSettings()
+        Using Server As New StandIn("M1", "M2")
+            OnUiThread(Sub()
+                           Dim Tab As TabForm = OpenConfig()
+                           Tab.TextBox20.Text = "P"
+                           WithYes(Sub() Tab.IO_device_lst.SelectedIndex = 1)
+                           Assert.Equal("P", Lines(Server, "Command list for M1")(0))
+                           Assert.Equal("O", Tab.TextBox20.Text)
+                           Tab.TextBox20.Text = "Q"
+                           Tab.IO_device_lst.SelectedIndex = 0
+                           Assert.Equal({"Configuration for machine 'M1' has been changed. Save it now?", "Configuration for machine 'M2' has been changed. Save it now?"}, Messages)
+                           Assert.Equal("O", Lines(Server, "Command list for M2")(0))
+                           Assert.Equal("P", Tab.TextBox20.Text)
+                       End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MachinesAreAddedWithCopiedSettingsRenamedDeletedAndReordered()
+        Using Server As New StandIn("M1", "M2")
+            OnUiThread(Sub()
+                           Dim Tab As TabForm = OpenConfig()
+                           Tab.TextBox20.Text = "P"
+                           Tab.Apply_button.PerformClick()
+                           WhenShown("Machine_name_form", Sub(F)
+                                                              CType(F, Machine_name_form).Name_txt.Text = "M3"
+                                                              CType(F, Machine_name_form).Copy_lst.SelectedIndex = 1
+                                                              CType(F, Machine_name_form).OK_button.PerformClick()
+                                                          End Sub)
+                           Tab.Add_machine_button.PerformClick()
+                           Assert.Equal(Lines(Server, "Command list for M1"), Lines(Server, "Command list for M3"))
+                           Assert.Equal("M3", Tab.IO_device_lst.Text)
+                           WhenShown("Machine_name_form", Sub(F)
+                                                              CType(F, Machine_name_form).Name_txt.Text = "M4"
+                                                              CType(F, Machine_name_form).OK_button.PerformClick()
+                                                          End Sub)
+                           Tab.Rename_machine_button.PerformClick()
+                           Assert.Equal({"M1", "M2", "M4"}, Lines(Server, "PC-DNC Plus IO device list"))
+                           Assert.Equal("P", Lines(Server, "Command list for M4")(0))
+                           Assert.Equal("M4", Tab.IO_device_lst.Text)
+                           Tab.Reorder_button.PerformClick()
+                           Dim Reorder As Reorder_form = DNC_Interface_Prototype.My.MyProject.Forms.Reorder_form
+                           Reorder.ListBox1.SelectedIndex = 2
+                           Reorder.Up_button.PerformClick()
+                           Reorder.Save_button.PerformClick()
+                           Assert.Equal({"M1", "M4", "M2"}, Lines(Server, "PC-DNC Plus IO device list"))
+                           Assert.Equal(1, Tab.IO_device_lst.SelectedIndex)
+                           WithYes(Sub() Tab.Delete_machine_button.PerformClick())
+                           Assert.Equal({"M1", "M2"}, Lines(Server, "PC-DNC Plus IO device list"))
+                           Assert.Equal({"M1", "M2"}, Tab.IO_device_lst.Items.Cast(Of String)())
+                           Assert.Equal({"Machine 'M3' renamed to 'M4' in machine list", "Delete machine 'M4'"}, Messages)
+                       End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub OneMachineIsBackedUpToANewFolderAndRestored()
+        Using Server As New StandIn("M1", "M2")
+            OnUiThread(Sub()
+                           Dim Tab As TabForm = OpenConfig()
+                           Dim Folder As String = Server.Path("Backup")
+                           Dim Run As Action(Of Boolean) = Sub(Restore)
+                                                               WhenShown("Backup_form", Sub(F)
+                                                                                            Dim Dialog As Backup_form = CType(F, Backup_form)
+                                                                                            Dialog.Restore_radio.Checked = Restore
+                                                                                            Dialog.Selected_radio.Checked = True
+                                                                                            Dialog.Folder_txt.Text = Folder
+                                                                                            Dialog.Go_button.PerformClick()
+                                                                                        End Sub)
+                                                               Tab.Backup_button.PerformClick()
+                                                           End Sub
+                           WithYes(Sub() Run(False))
+                           Assert.True(IO.File.Exists(IO.Path.Combine(Folder, "Command list for M1")))
+                           Assert.False(IO.File.Exists(IO.Path.Combine(Folder, "Command list for M2")))
+                           Tab.TextBox20.Text = "P"
+                           Tab.Apply_button.PerformClick()
+                           Run(True)
+                           Assert.Equal("O", Lines(Server, "Command list for M1")(0))
+                           Assert.Equal("O", Tab.TextBox20.Text)
+                           Assert.Equal({"This directory does not exist." & vbCrLf & "Do you want to create it?", "Backup function completed", "Restore function completed"}, Messages)
+                       End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheLicenceUpdateIsRefusedForAWrongSecurityPassword()
+        Using Server As New StandIn("M1")
+            OnUiThread(Sub()
+                           Dim Tab As TabForm = OpenConfig()
+                           Tab.TabControl1.SelectedTab = Tab.TabPage6
+                           Tab.TextBox79.Text = "12345678"
+                           Tab.TextBox80.Text = "123456789012"
+                           Tab.TextBox74.Text = "Springfield"
+                           Tab.Button5.PerformClick()
+                           Tab.TextBox79.Text = "123456789"
+                           Tab.Button5.PerformClick()
+                           Assert.Equal({"Security password is not 9 characters long", "Client exception:  Security password not valid"}, Messages)
+                           Assert.False(IO.File.Exists(Server.Path("Customer.key")))
+                       End Sub)
+        End Using
+    End Sub
+End Class
