@@ -47,6 +47,7 @@ Partial Public Class TabForm
     Friend WithEvents Reorder_button As System.Windows.Forms.Button
 
     Private Sub TabForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If Not Leave_security() Then e.Cancel = True : Exit Sub
         ' Clears the flag set in Load and passes the current machine index back to Form1.
         Form1.SubMenuShown = False
         Form1.StatusChanged = Machineselected
@@ -163,6 +164,8 @@ Partial Public Class TabForm
         Dim Temp_string As String = ""
         Dim Temp_count As Integer = 0
 
+        Load_security_captions()
+        If Not Form1.Client.Security.AllFunctionsPermitted Then Exit Sub
         For Loop_constant = 0 To 128
             Temp_string = Form1.Client.Users(Loop_constant)
 
@@ -172,6 +175,7 @@ Partial Public Class TabForm
                 ' are skipped.
                 Temp_count = InStr(Temp_string, "|")
                 If Temp_count <> 0 Then
+                    Users(User_lst.Items.Count) = Temp_string
                     User_lst.Items.Add(Mid(Temp_string, 1, Temp_count - 1))
                 End If
             End If
@@ -180,5 +184,182 @@ Partial Public Class TabForm
         ' At least one user must have been listed, or SetSelected(0) throws on the empty list.
         User_lst.SetSelected(0, True)
 
+    End Sub
+
+    Dim Shown_user As Integer = -1
+    Dim Showing_user As Boolean = False
+
+    Private Function Permission_boxes() As CheckBox()
+        Return New CheckBox() {Chk0, Chk1, Chk2, Chk3, Chk4, Chk5, Chk6, Chk7, Chk8, Chk9, Chk10, Chk11, Chk12, Chk13, Chk14}
+    End Function
+
+    Private Sub Load_security_captions()
+        Dim Texts() As Control = {Label89, Label90, Label91, Label92, Label93, Label94, Chk_log_off, Label95, Chk_disconnect_client, Label96, Chk_abbreviate_list, Chk_blank_list, Command1, Command2, Command3, Command4, Command5, GroupBox12, Chk0, Chk1, Chk2, Chk3, Chk4, Chk11, Chk5, Chk12, Chk6, Chk7, Chk8, Chk10, Chk9, Chk13, Chk14}
+        Dim Loop_constant As Integer
+
+        For Loop_constant = 0 To 32
+            Texts(Loop_constant).Text = Form1.Caption(590 + Loop_constant)
+        Next
+        Chk_all.Text = Form1.Caption(622)
+        If Not Form1.Client.Security.AllFunctionsPermitted Then
+            For Each Item As Control In User_lst.Parent.Controls
+                Item.Enabled = False
+            Next
+            TextBox82.Text = Form1.Caption(625) & vbCrLf & Form1.Caption(626) & vbCrLf & Form1.Caption(627)
+            TextBox82.SetBounds(14, 180, 570, 90)
+            TextBox82.Visible = True
+            TextBox82.BringToFront()
+        End If
+    End Sub
+
+    Private Sub Break_down_string(ByVal User As String)
+        Dim Parts() As String = Split(User, "|")
+        Dim Boxes() As CheckBox = Permission_boxes()
+        Dim Permissions As Integer = 0
+        Dim Loop_constant As Integer
+
+        Showing_user = True
+        Password_txt.Text = Parts(1)
+        Password2_txt.Text = Parts(1)
+        Machine_lst.ClearSelected()
+        For Loop_constant = 2 To UBound(Parts) - 3
+            If Machine_lst.Items.Contains(Parts(Loop_constant)) Then Machine_lst.SetSelected(Machine_lst.Items.IndexOf(Parts(Loop_constant)), True)
+        Next
+        Permissions = Val(Parts(UBound(Parts) - 1)) + Val(Parts(UBound(Parts))) * 256
+        For Loop_constant = 0 To 14
+            Boxes(Loop_constant).Checked = (Permissions And (1 << Loop_constant)) <> 0
+        Next
+        Chk_all.Checked = Chk14.Checked
+        If Not SecurityChangeMade Then
+            With Form1.Client.Security
+                Max_size_txt.Text = .MaxSizeOfSecurityLogBytes / 1024
+                Log_off_txt.Text = .LogOffUserIfInactiveForMinutes
+                Chk_log_off.Checked = .LogOffUserIfInactiveForMinutes > 0
+                Disconnect_client_txt.Text = .LogOffClientIfInactiveForMinutes
+                Chk_disconnect_client.Checked = .LogOffClientIfInactiveForMinutes > 0
+                Chk_abbreviate_list.Checked = .MachineListShowsOnlyPermittedMachines
+                Chk_blank_list.Checked = .MachineListShowsBlank
+            End With
+        End If
+        Showing_user = False
+    End Sub
+
+    Private Function Store_shown_user() As Boolean
+        Dim Machines As String = ""
+        Dim Permissions As Integer = 0
+        Dim Loop_constant As Integer
+
+        If Password_txt.Text <> Password2_txt.Text Then
+            MsgBox(Form1.Caption(550))
+            Return False
+        End If
+        For Each Item As String In Machine_lst.SelectedItems
+            Machines = Machines & "|" & Item
+        Next
+        If Machine_lst.GetSelected(0) Then Machines = "|All machines"
+        For Loop_constant = 0 To 14
+            If Permission_boxes()(Loop_constant).Checked Then Permissions = Permissions + (1 << Loop_constant)
+        Next
+        Users(Shown_user) = User_lst.Items(Shown_user) & "|" & Password_txt.Text & "|" & Mid(Machines, 2) & "||" & (Permissions And 255) & "|" & (Permissions >> 8)
+        Return True
+    End Function
+
+    Private Function Apply_security() As Boolean
+        Dim Loop_constant As Integer
+
+        If Shown_user >= 0 AndAlso Not Store_shown_user() Then Return False
+        For Loop_constant = 0 To 256
+            Form1.Client.Users(Loop_constant) = Users(Loop_constant)
+        Next
+        With Form1.Client.Security
+            .MaxSizeOfSecurityLogBytes = Val(Max_size_txt.Text) * 1024
+            .LogOffUserIfInactiveForMinutes = IIf(Chk_log_off.Checked, Val(Log_off_txt.Text), 0)
+            .LogOffClientIfInactiveForMinutes = IIf(Chk_disconnect_client.Checked, Val(Disconnect_client_txt.Text), 0)
+            .MachineListShowsOnlyPermittedMachines = Chk_abbreviate_list.Checked
+            .MachineListShowsBlank = Chk_blank_list.Checked
+        End With
+        Form1.Client.WriteUserNames(Form1.Client.Server.Path)
+        SecurityChangeMade = False
+        Return True
+    End Function
+
+    Private Sub Cancel_security()
+        SecurityChangeMade = False
+        ReDim Users(256)
+        Shown_user = -1
+        User_lst.Items.Clear()
+        Load_Security_settings()
+    End Sub
+
+    Private Function Leave_security() As Boolean
+        If Not SecurityChangeMade Then Return True
+        If MsgBox(Form1.Caption(623) & vbCrLf & Form1.Caption(624), MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then Return Apply_security()
+        Cancel_security()
+        Return True
+    End Function
+
+    Private Sub Security_changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Chk0.CheckedChanged, Chk1.CheckedChanged, Chk2.CheckedChanged, Chk3.CheckedChanged, Chk4.CheckedChanged, Chk5.CheckedChanged, Chk6.CheckedChanged, Chk7.CheckedChanged, Chk8.CheckedChanged, Chk9.CheckedChanged, Chk10.CheckedChanged, Chk11.CheckedChanged, Chk12.CheckedChanged, Chk13.CheckedChanged, Chk14.CheckedChanged, _
+            Chk_log_off.CheckedChanged, Chk_disconnect_client.CheckedChanged, Chk_abbreviate_list.CheckedChanged, Chk_blank_list.CheckedChanged, Password_txt.TextChanged, Password2_txt.TextChanged, Machine_lst.SelectedIndexChanged, Max_size_txt.TextChanged, Log_off_txt.TextChanged, Disconnect_client_txt.TextChanged
+        If Not Showing_user Then SecurityChangeMade = True
+    End Sub
+
+    Private Sub Chk_all_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Chk_all.CheckedChanged
+        If Showing_user Then Exit Sub
+        For Each Box As CheckBox In Permission_boxes()
+            Box.Checked = Chk_all.Checked
+        Next
+        SecurityChangeMade = True
+    End Sub
+
+    Private Sub User_lst_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles User_lst.SelectedIndexChanged
+        If User_lst.SelectedIndex < 0 Or User_lst.SelectedIndex = Shown_user Then Exit Sub
+        If Shown_user >= 0 AndAlso Not Store_shown_user() Then
+            User_lst.SelectedIndex = Shown_user
+            Exit Sub
+        End If
+        Shown_user = User_lst.SelectedIndex
+        Break_down_string(Users(Shown_user))
+    End Sub
+
+    Private Sub Security_tab_Deselecting(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TabControlCancelEventArgs) Handles TabControl1.Deselecting
+        If e.TabPage Is User_lst.Parent AndAlso Not Leave_security() Then e.Cancel = True
+    End Sub
+
+    Private Sub Command1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command1.Click
+        Apply_security()
+    End Sub
+
+    Private Sub Command2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command2.Click
+        Cancel_security()
+    End Sub
+
+    Private Sub Command3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command3.Click
+        If Apply_security() Then Me.Close()
+    End Sub
+
+    Private Sub Command4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command4.Click
+        Dim Name As String = Trim(New_User_txt.Text)
+
+        If Name = "" Or User_lst.Items.Contains(Name) Then Exit Sub
+        Users(User_lst.Items.Count) = Name & "||||0|0"
+        User_lst.Items.Add(Name)
+        User_lst.SelectedIndex = User_lst.Items.Count - 1
+        New_User_txt.Text = ""
+        SecurityChangeMade = True
+    End Sub
+
+    Private Sub Command5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command5.Click
+        Dim Index As Integer = User_lst.SelectedIndex
+        Dim Loop_constant As Integer
+
+        If Index < 0 Then Exit Sub
+        For Loop_constant = Index To 255
+            Users(Loop_constant) = Users(Loop_constant + 1)
+        Next
+        Users(256) = ""
+        Shown_user = -1
+        User_lst.Items.RemoveAt(Index)
+        If User_lst.Items.Count > 0 Then User_lst.SelectedIndex = 0
+        SecurityChangeMade = True
     End Sub
 End Class

@@ -44,7 +44,4 @@ Partial Public Class TabForm
 
     Private Sub read_configs(ByVal index As Integer)
     End Sub
-
-    Private Sub Break_down_string(ByVal User As String)
-    End Sub
 End Class
