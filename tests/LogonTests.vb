@@ -71,7 +71,7 @@ Public Class LogonTests
     End Sub
 
     <Fact>
-    Public Sub APortCommandFromTheMachineMenuReachesTheServerAndTheListShowsTheNewStatus()
+    Public Sub MachineMenuCommandsReachTheServerAndTheListFollows()
         Using Server As New StandIn("M1")
             OnUiThread(Sub()
                            Dim Main As Form1 = LogOn()
@@ -80,6 +80,12 @@ Public Class LogonTests
                            ClickMenu(Main.CncListControl1.ContextMenuStrip1, 0)
                            Assert.True(WaitUntil(Function() CType(Main.CncListControl1.ListBox1.Items(0), CncListControl.CncListItem).Line2 = "Idle"))
                            Assert.Equal("Idle", IO.File.ReadAllLines(Server.Path("Status of M1"))(0))
+                           IO.File.WriteAllText(Server.Path("Queue list for M1"), "O1000.nc" & vbCrLf)
+                           Assert.True(WaitUntil(Function() CType(Main.CncListControl1.ListBox1.Items(0), CncListControl.CncListItem).QueueList(0) = "O1000.nc"))
+                           Main.CncListControl1.ContextMenuStrip1.Show(Main.CncListControl1, New Drawing.Point(10, 10))
+                           ClickMenu(Main.CncListControl1.ContextMenuStrip1, 5)
+                           Assert.Equal("", IO.File.ReadAllText(Server.Path("Queue list for M1")))
+                           Assert.True(WaitUntil(Function() CType(Main.CncListControl1.ListBox1.Items(0), CncListControl.CncListItem).QueueList(0) = ""))
                        End Sub)
         End Using
     End Sub

@@ -382,6 +382,7 @@ Public Class CncListControl
                     Form1.Client.PortCommand(Form1.MachineSelected - 1).SendNow = True
                 Case Form1.Caption(24)
                     Form1.Client.ClearQueue(Form1.Client.Machine_list(Form1.MachineSelected - 1))
+                    Form1.StatusChanged = Form1.MachineSelected - 1
                 Case Form1.Caption(26) 'tool timing command for monitoring process
                     ShellReturnValue = Shell("""C:\programdata\PC-DNC Pro Client\Cycle_time_pro.exe""" & """" _
                                              & Form1.Client.Machine_list(Form1.MachineSelected - 1) & "|" & Form1.Server_scratchpad_directory & """", AppWinStyle.NormalFocus, False)
