@@ -209,7 +209,7 @@ Partial Class Diagnostics_form
         '
         Me.RadioButton4.AutoSize = True
         Me.RadioButton4.Checked = True
-        Me.RadioButton4.Location = New System.Drawing.Point(10, 6)
+        Me.RadioButton4.Location = New System.Drawing.Point(5, 6)
         Me.RadioButton4.Name = "RadioButton4"
         Me.RadioButton4.TabIndex = 17
         Me.RadioButton4.TabStop = True
@@ -218,7 +218,7 @@ Partial Class Diagnostics_form
         'RadioButton5
         '
         Me.RadioButton5.AutoSize = True
-        Me.RadioButton5.Location = New System.Drawing.Point(100, 6)
+        Me.RadioButton5.Location = New System.Drawing.Point(115, 6)
         Me.RadioButton5.Name = "RadioButton5"
         Me.RadioButton5.TabIndex = 18
         Me.RadioButton5.TabStop = True
@@ -227,7 +227,7 @@ Partial Class Diagnostics_form
         'RadioButton6
         '
         Me.RadioButton6.AutoSize = True
-        Me.RadioButton6.Location = New System.Drawing.Point(190, 6)
+        Me.RadioButton6.Location = New System.Drawing.Point(225, 6)
         Me.RadioButton6.Name = "RadioButton6"
         Me.RadioButton6.TabIndex = 19
         Me.RadioButton6.TabStop = True
@@ -238,9 +238,9 @@ Partial Class Diagnostics_form
         Me.Panel1.Controls.Add(Me.RadioButton4)
         Me.Panel1.Controls.Add(Me.RadioButton5)
         Me.Panel1.Controls.Add(Me.RadioButton6)
-        Me.Panel1.Location = New System.Drawing.Point(560, 578)
+        Me.Panel1.Location = New System.Drawing.Point(550, 578)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(320, 32)
+        Me.Panel1.Size = New System.Drawing.Size(335, 32)
         Me.Panel1.TabIndex = 20
         '
         'GroupBox1
