@@ -3,6 +3,7 @@
 Module PlusServer
     Dim Share As String = ""
     Dim Terminal As New List(Of String)
+    Dim Renewed As New Dictionary(Of String, DateTime)
 
     Sub Main(ByVal args() As String)
         Dim Admin As String = "Admin"
@@ -94,12 +95,23 @@ Module PlusServer
         Dim Text() As String
         Dim Line As String = ""
 
+        For Each Token As String In Renewed.Keys.ToList()
+            If Not IO.File.Exists(F(Token)) Then Renewed.Remove(Token)
+        Next
         For Each File As String In IO.Directory.GetFiles(Share, "Client *")
             Name = IO.Path.GetFileName(File)
             If Name.EndsWith(" renewal") Then
+                Renewed(Mid(Name, 1, Len(Name) - 8)) = Now
                 IO.File.Delete(File)
             ElseIf Name.StartsWith("Client token ") Then
-                If Not IO.File.Exists(F("Client " & Mid(Name, 14) & " confirmation")) Then IO.File.WriteAllText(F("Client " & Mid(Name, 14) & " confirmation"), "Confirmed" & vbCrLf)
+                ' A client renews its token every 10 seconds; one that stops for 30 seconds has gone.
+                If Not Renewed.ContainsKey(Name) Then Renewed(Name) = Now
+                If Now.Subtract(Renewed(Name)).TotalSeconds > 30 Then
+                    IO.File.Delete(File)
+                    Renewed.Remove(Name)
+                ElseIf Not IO.File.Exists(F("Client " & Mid(Name, 14) & " confirmation")) Then
+                    IO.File.WriteAllText(F("Client " & Mid(Name, 14) & " confirmation"), "Confirmed" & vbCrLf)
+                End If
             ElseIf Name.EndsWith(" confirmation") Then
                 If Not IO.File.Exists(F("Client token " & Mid(Name, 8, Len(Name) - 20))) Then IO.File.Delete(File)
             ElseIf Name.StartsWith("Client event ") Then
