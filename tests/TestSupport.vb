@@ -62,6 +62,7 @@ Public Module TestSupport
                                           Boxes.Stop()
                                           For Each F As Form In OpenForms()
                                               F.Close()
+                                              If TypeOf F Is Form1 Then Stop_watching(CType(F, Form1).Client)
                                           Next
                                       End Sub)
         Messages.Clear()
@@ -69,6 +70,16 @@ Public Module TestSupport
         T.Start()
         T.Join()
         If Failure IsNot Nothing Then Throw New Exception(Failure.ToString())
+    End Sub
+
+    ''' <summary>
+    ''' Each test's client has folder watchers of its own, which the program would reuse at its
+    ''' next logon; they are stopped so that they do not hold up the next test's events.
+    ''' </summary>
+    Private Sub Stop_watching(ByVal Client As PlusClient)
+        For Each Field As Reflection.FieldInfo In GetType(PlusClient).GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            If Field.FieldType Is GetType(IO.FileSystemWatcher) Then CType(Field.GetValue(Client), IO.FileSystemWatcher).EnableRaisingEvents = False
+        Next
     End Sub
 
     Public Function OpenForms() As Form()
