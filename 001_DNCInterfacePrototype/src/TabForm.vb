@@ -330,7 +330,4 @@ Partial Public Class TabForm
             Form1.Client.CreateNewLicenseKey(TextBox79.Text, TextBox80.Text, TextBox73.Text, TextBox74.Text)
         End If
     End Sub
-
-    Private Sub Break_down_string(ByVal User As String)
-    End Sub
 End Class
