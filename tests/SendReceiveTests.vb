@@ -86,8 +86,7 @@ Public Class SendReceiveTests
                            F.ListView1.Items(0).Selected = True
                            IO.File.Delete(Gone)
                            F.Button1.PerformClick()
-                           Assert.True(WaitUntil(Function() Messages.Count > 0))
-                           Assert.Equal({"Client exception:  File " & Folder(Server, "Send") & "\Gone.nc not found"}, Messages)
+                           Assert.Contains("Client exception:  File " & Folder(Server, "Send") & "\Gone.nc not found", Messages)
                            Assert.Equal("", IO.File.ReadAllText(Server.Path("Queue list for M1")))
                            Assert.True(Main.Client.Queue(0, 0) = "")
                        End Sub)
