@@ -4,43 +4,10 @@ Public Class ConfigTests
         Dim Main As Form1 = LogOn()
         Dim Tab As TabForm = DNC_Interface_Prototype.My.MyProject.Forms.TabForm
         Main.MachineSelected = 1
-        Main.cmdConfig.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Main.cmdConfig, {EventArgs.Empty})
+        Raise(Main.cmdConfig, "OnClick", EventArgs.Empty)
         WaitUntil(Function() Tab.Visible)
         Return Tab
     End Function
-
-    ''' <summary>
-    ''' Stands for a message box: TestSupport's timer closes it, and Action then runs inside that
-    ''' timer's tick, where the timer cannot tick again and close a box before it is answered.
-    ''' </summary>
-    Private Class MessageBoxForm
-        Inherits Form
-        Private msgbox_text As String = "(Yes)"
-    End Class
-
-    ''' <summary>
-    ''' Runs Action answering Yes to each message box it raises; their texts go to Messages.
-    ''' </summary>
-    Private Sub WithYes(ByVal Action As Action)
-        Dim Trigger As New MessageBoxForm
-        Dim Answer As New Timer With {.Interval = 1}
-        AddHandler Answer.Tick, Sub()
-                                    For Each F As Form In OpenForms()
-                                        If F.Visible And F.GetType().FullName = "System.Windows.Forms.MessageBox+MessageBoxForm" Then
-                                            Messages.Add(CStr(F.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(F)))
-                                            F.DialogResult = DialogResult.Yes
-                                        End If
-                                    Next
-                                End Sub
-        AddHandler Trigger.FormClosed, Sub()
-                                           Answer.Start()
-                                           Action()
-                                           Answer.Stop()
-                                       End Sub
-        Trigger.Show()
-        WaitUntil(Function() Trigger.IsDisposed)
-        Messages.Remove("(Yes)")
-    End Sub
 
     Private Function Lines(ByVal Server As StandIn, ByVal Name As String) As String()
         Return IO.File.ReadAllLines(Server.Path(Name))
@@ -79,7 +46,8 @@ Public Class ConfigTests
             OnUiThread(Sub()
                            Dim Tab As TabForm = OpenConfig()
                            Tab.TextBox20.Text = "P"
-                           WithYes(Sub() Tab.IO_device_lst.SelectedIndex = 1)
+                           Answers.Enqueue("Yes")
+                           Tab.IO_device_lst.SelectedIndex = 1
                            Assert.Equal("P", Lines(Server, "Command list for M1")(0))
                            Assert.Equal("O", Tab.TextBox20.Text)
                            Tab.TextBox20.Text = "Q"
@@ -121,7 +89,8 @@ Public Class ConfigTests
                            Reorder.Save_button.PerformClick()
                            Assert.Equal({"M1", "M4", "M2"}, Lines(Server, "PC-DNC Plus IO device list"))
                            Assert.Equal(1, Tab.IO_device_lst.SelectedIndex)
-                           WithYes(Sub() Tab.Delete_machine_button.PerformClick())
+                           Answers.Enqueue("Yes")
+                           Tab.Delete_machine_button.PerformClick()
                            Assert.Equal({"M1", "M2"}, Lines(Server, "PC-DNC Plus IO device list"))
                            Assert.Equal({"M1", "M2"}, Tab.IO_device_lst.Items.Cast(Of String)())
                            Assert.Equal({"Machine 'M3' renamed to 'M4' in machine list", "Delete machine 'M4'"}, Messages)
@@ -145,7 +114,8 @@ Public Class ConfigTests
                                                                                         End Sub)
                                                                Tab.Backup_button.PerformClick()
                                                            End Sub
-                           WithYes(Sub() Run(False))
+                           Answers.Enqueue("Yes")
+                           Run(False)
                            Assert.True(IO.File.Exists(IO.Path.Combine(Folder, "Command list for M1")))
                            Assert.False(IO.File.Exists(IO.Path.Combine(Folder, "Command list for M2")))
                            Tab.TextBox20.Text = "P"

@@ -11,13 +11,6 @@ Public Class DiagnosticsTests
         Return Form
     End Function
 
-    ''' <summary>
-    ''' Raises a control's event as the mouse or keyboard does, through its protected On... method.
-    ''' </summary>
-    Private Sub Raise(ByVal Target As Control, ByVal Method As String, ByVal Args As EventArgs)
-        GetType(Control).GetMethod(Method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {Args})
-    End Sub
-
     <Fact>
     Public Sub TheActivityLogShownFollowsWhatTheServerLogs()
         Using Server As New StandIn("M1")

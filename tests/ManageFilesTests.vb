@@ -30,10 +30,6 @@ Public Class ManageFilesTests
         Return Join(Form.ListView1.Items.Cast(Of ListViewItem)().Select(Function(I) I.Text).ToArray(), ",")
     End Function
 
-    Private Sub Raise(ByVal Target As Control, ByVal Method As String, ByVal Args As EventArgs)
-        Target.GetType().GetMethod(Method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {Args})
-    End Sub
-
     <Fact>
     Public Sub TheDetailedListingSortsByDateAndBySizeInBothOrders()
         Using Server As New StandIn("M1")
@@ -106,50 +102,22 @@ Public Class ManageFilesTests
         End Using
     End Sub
 
-    ''' <summary>
-    ''' Clicks the button named Answer in the next message box. (OnUiThread closes every message box.)
-    ''' </summary>
-    Private Sub AnswerBox(ByVal Answer As String)
-        Dim Watch As New Timer With {.Interval = 50}
-        AddHandler Watch.Tick, Sub()
-                                   For Each F As Form In OpenForms()
-                                       If F.GetType().Name = "MessageBoxForm" AndAlso F.Visible Then
-                                           Watch.Stop()
-                                           F.Controls.OfType(Of Button)().First(Function(B) B.Text = Answer).PerformClick()
-                                       End If
-                                   Next
-                               End Sub
-        Watch.Start()
-    End Sub
-
     <Fact>
     Public Sub DeleteAsksAndDeletesOnlyWhenTheAnswerIsYes()
-        Dim Failure As Exception = Nothing
         Using Server As New StandIn("M1")
-            Dim T As New Threading.Thread(Sub()
-                                              Try
-                                                  Dim Form As Manage_files_form = Open(Server, "a.nc", "b.nc")
-                                                  SelectFile(Form, "a.nc")
-                                                  AnswerBox("No")
-                                                  ClickMenu(Form.ContextMenuStrip1, 2)
-                                                  Assert.True(IO.File.Exists(Send(Server, "a.nc")))
-                                                  SelectFile(Form, "a.nc")
-                                                  AnswerBox("Yes")
-                                                  ClickMenu(Form.ContextMenuStrip1, 2)
-                                                  Assert.False(IO.File.Exists(Send(Server, "a.nc")))
-                                                  Assert.Equal("b.nc", Names(Form))
-                                              Catch ex As Exception
-                                                  Failure = ex
-                                              End Try
-                                              For Each F As Form In OpenForms()
-                                                  F.Close()
-                                              Next
-                                          End Sub)
-            T.SetApartmentState(Threading.ApartmentState.STA)
-            T.Start()
-            T.Join()
+            OnUiThread(Sub()
+                           Dim Form As Manage_files_form = Open(Server, "a.nc", "b.nc")
+                           SelectFile(Form, "a.nc")
+                           Answers.Enqueue("No")
+                           ClickMenu(Form.ContextMenuStrip1, 2)
+                           Assert.True(IO.File.Exists(Send(Server, "a.nc")))
+                           SelectFile(Form, "a.nc")
+                           Answers.Enqueue("Yes")
+                           ClickMenu(Form.ContextMenuStrip1, 2)
+                           Assert.False(IO.File.Exists(Send(Server, "a.nc")))
+                           Assert.Equal("b.nc", Names(Form))
+                       End Sub)
         End Using
-        If Failure IsNot Nothing Then Throw New Exception(Failure.ToString())
     End Sub
 
     <Fact>

@@ -3,7 +3,7 @@ Public Class SecurityTests
     Private Function OpenSecurityTab(ByVal Main As Form1) As TabForm
         Dim Config As TabForm = DNC_Interface_Prototype.My.MyProject.Forms.TabForm
         Main.MachineSelected = 1
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Main.cmdConfig, {EventArgs.Empty})
+        Raise(Main.cmdConfig, "OnClick", EventArgs.Empty)
         WaitUntil(Function() Config.Visible)
         Config.TabControl1.SelectedIndex = 6
         Return Config

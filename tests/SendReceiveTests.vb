@@ -2,7 +2,7 @@ Public Class SendReceiveTests
 
     Private Function Open(Of T As Form)(ByVal Main As Form1, ByVal Button As PictureBox) As T
         Main.CncListControl1.ListBox1.SelectedIndex = 0
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Button, {EventArgs.Empty})
+        Raise(Button, "OnClick", EventArgs.Empty)
         Assert.True(WaitUntil(Function() OpenForms().OfType(Of T)().Any(Function(F) F.Visible)))
         Return OpenForms().OfType(Of T)().First()
     End Function

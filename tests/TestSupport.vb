@@ -35,6 +35,10 @@ End Class
 
 Public Module TestSupport
     Public Messages As New List(Of String)
+    ''' <summary>
+    ''' Buttons to click, in turn, in the message boxes that offer them; other boxes are closed.
+    ''' </summary>
+    Public Answers As New Queue(Of String)
 
     ''' <summary>
     ''' Runs Body on a new STA thread, whose forms are the program's default instances for that
@@ -49,7 +53,13 @@ Public Module TestSupport
                                                                      For Each F As Form In OpenForms()
                                                                          If F.GetType().Name = "MessageBoxForm" Then
                                                                              Messages.Add(CStr(F.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(F)))
-                                                                             F.Close()
+                                                                             Dim Answer As Button = F.Controls.OfType(Of Button)().FirstOrDefault(Function(B) Answers.Count > 0 AndAlso B.Text = Answers.Peek())
+                                                                             If Answer Is Nothing Then
+                                                                                 F.Close()
+                                                                             Else
+                                                                                 Answers.Dequeue()
+                                                                                 Answer.PerformClick()
+                                                                             End If
                                                                          End If
                                                                      Next
                                                                  End Sub
@@ -66,6 +76,7 @@ Public Module TestSupport
                                           Next
                                       End Sub)
         Messages.Clear()
+        Answers.Clear()
         T.SetApartmentState(Threading.ApartmentState.STA)
         T.Start()
         T.Join()
@@ -149,5 +160,12 @@ Public Module TestSupport
     ''' </summary>
     Public Sub ClickMenu(ByVal Menu As ToolStrip, ByVal Index As Integer)
         Menu.GetType().GetMethod("OnItemClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Menu, {New ToolStripItemClickedEventArgs(Menu.Items(Index))})
+    End Sub
+    ''' <summary>
+    ''' Raises a control's event as the mouse or keyboard does, through its protected On... method
+    ''' (Form1's function buttons are pictures, which have no PerformClick).
+    ''' </summary>
+    Public Sub Raise(ByVal Target As Control, ByVal Method As String, ByVal Args As EventArgs)
+        Target.GetType().GetMethod(Method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {Args})
     End Sub
 End Module
