@@ -246,6 +246,7 @@ Partial Public Class TabForm
 
     Private Function Store_shown_user() As Boolean
         Dim Machines As String = ""
+        Dim Boxes() As CheckBox = Permission_boxes()
         Dim Permissions As Integer = 0
         Dim Loop_constant As Integer
 
@@ -258,7 +259,7 @@ Partial Public Class TabForm
         Next
         If Machine_lst.GetSelected(0) Then Machines = "|All machines"
         For Loop_constant = 0 To 14
-            If Permission_boxes()(Loop_constant).Checked Then Permissions = Permissions + (1 << Loop_constant)
+            If Boxes(Loop_constant).Checked Then Permissions = Permissions + (1 << Loop_constant)
         Next
         Users(Shown_user) = User_lst.Items(Shown_user) & "|" & Password_txt.Text & "|" & Mid(Machines, 2) & "||" & (Permissions And 255) & "|" & (Permissions >> 8)
         Return True
