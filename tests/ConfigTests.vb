@@ -2,11 +2,7 @@ Public Class ConfigTests
 
     Private Function OpenConfig() As TabForm
         Dim Main As Form1 = LogOn()
-        Dim Tab As TabForm = DNC_Interface_Prototype.My.MyProject.Forms.TabForm
-        Main.MachineSelected = 1
-        Raise(Main.cmdConfig, "OnClick", EventArgs.Empty)
-        WaitUntil(Function() Tab.Visible)
-        Return Tab
+        Return OpenFunction(Of TabForm)(Main, Main.cmdConfig)
     End Function
 
     Private Function Lines(ByVal Server As StandIn, ByVal Name As String) As String()

@@ -1,14 +1,7 @@
 Public Class DiagnosticsTests
 
-    ''' <summary>
-    ''' Opens Diagnostics for the first machine as the user does: the machine, then the Diagnostics button.
-    ''' </summary>
     Private Function Open_diagnostics(ByVal Main As Form1) As Diagnostics_form
-        Dim Form As Diagnostics_form = DNC_Interface_Prototype.My.MyProject.Forms.Diagnostics_form
-        Main.MachineSelected = 1
-        Raise(Main.cmdDiagnostics, "OnClick", EventArgs.Empty)
-        Assert.True(WaitUntil(Function() Form.Visible))
-        Return Form
+        Return OpenFunction(Of Diagnostics_form)(Main, Main.cmdDiagnostics)
     End Function
 
     <Fact>

@@ -9,11 +9,7 @@ Public Class ManageFilesTests
             IO.File.WriteAllText(Send(Server, Name), Program)
         Next
         Dim Main As Form1 = LogOn()
-        Main.CncListControl1.ListBox1.SelectedIndex = 0
-        Raise(Main.cmdManageFiles, "OnClick", EventArgs.Empty)
-        Dim Form As Manage_files_form = DNC_Interface_Prototype.My.MyProject.Forms.Manage_files_form
-        Assert.True(WaitUntil(Function() Form.Visible))
-        Return Form
+        Return OpenFunction(Of Manage_files_form)(Main, Main.cmdManageFiles)
     End Function
 
     Private Function Send(ByVal Server As StandIn, ByVal Name As String) As String

@@ -1,10 +1,7 @@
 Public Class SecurityTests
 
     Private Function OpenSecurityTab(ByVal Main As Form1) As TabForm
-        Dim Config As TabForm = DNC_Interface_Prototype.My.MyProject.Forms.TabForm
-        Main.MachineSelected = 1
-        Raise(Main.cmdConfig, "OnClick", EventArgs.Empty)
-        WaitUntil(Function() Config.Visible)
+        Dim Config As TabForm = OpenFunction(Of TabForm)(Main, Main.cmdConfig)
         Config.TabControl1.SelectedIndex = 6
         Return Config
     End Function

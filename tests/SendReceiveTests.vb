@@ -1,14 +1,7 @@
 Public Class SendReceiveTests
 
-    Private Function Open(Of T As Form)(ByVal Main As Form1, ByVal Button As PictureBox) As T
-        Main.CncListControl1.ListBox1.SelectedIndex = 0
-        Raise(Button, "OnClick", EventArgs.Empty)
-        Assert.True(WaitUntil(Function() OpenForms().OfType(Of T)().Any(Function(F) F.Visible)))
-        Return OpenForms().OfType(Of T)().First()
-    End Function
-
     Private Sub Send(ByVal Main As Form1, ByVal Name As String, ByVal ParamArray Options() As String)
-        Dim F As Send_file_form = Open(Of Send_file_form)(Main, Main.cmdSend)
+        Dim F As Send_file_form = OpenFunction(Of Send_file_form)(Main, Main.cmdSend)
         F.ListView1.Items.Cast(Of ListViewItem)().First(Function(I) I.Text = Name).Selected = True
         For Each O As String In Options
             CType(F.Controls.Find(O, True)(0), RadioButton).Checked = True
@@ -33,7 +26,7 @@ Public Class SendReceiveTests
                            Me.Send(Main, "P2.nc", "RadioButton4")
                            Me.Send(Main, "P3.nc", "RadioButton2")
                            Assert.Equal({Send & "P2.nc", Send & "P1.nc", Send & "P3.nc (DRIP FEED)"}, IO.File.ReadAllLines(Server.Path("Queue list for M1")))
-                           Dim Q As Manage_queue = Open(Of Manage_queue)(Main, Main.CmdManageQueue)
+                           Dim Q As Manage_queue = OpenFunction(Of Manage_queue)(Main, Main.CmdManageQueue)
                            Assert.Equal("P3.nc (DRIP FEED)", Q.ListView1.Items(2).Text)
                            Q.ListView1.Items(2).Selected = True
                            Q.Button1.PerformClick()
@@ -64,7 +57,7 @@ Public Class SendReceiveTests
         Using Server As New StandIn("M1")
             OnUiThread(Sub()
                            Dim Main As Form1 = LogOn()
-                           Dim F As Receive_form = Open(Of Receive_form)(Main, Main.cmdReceive)
+                           Dim F As Receive_form = OpenFunction(Of Receive_form)(Main, Main.cmdReceive)
                            Assert.Equal(Folder(Server, "Receive"), F.ListBox1.SelectedItem)
                            F.TextBox1.Text = "O2000.nc"
                            F.RadioButton3.Checked = True
@@ -82,7 +75,7 @@ Public Class SendReceiveTests
             IO.File.WriteAllText(Gone, "%")
             OnUiThread(Sub()
                            Dim Main As Form1 = LogOn()
-                           Dim F As Send_file_form = Open(Of Send_file_form)(Main, Main.cmdSend)
+                           Dim F As Send_file_form = OpenFunction(Of Send_file_form)(Main, Main.cmdSend)
                            F.ListView1.Items(0).Selected = True
                            IO.File.Delete(Gone)
                            F.Button1.PerformClick()

@@ -168,4 +168,14 @@ Public Module TestSupport
     Public Sub Raise(ByVal Target As Control, ByVal Method As String, ByVal Args As EventArgs)
         Target.GetType().GetMethod(Method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {Args})
     End Sub
+    ''' <summary>
+    ''' Opens one of Form1's functions for the first machine as the user does: the machine, then the
+    ''' function's button; returns the form that Form1 shows.
+    ''' </summary>
+    Public Function OpenFunction(Of T As Form)(ByVal Main As Form1, ByVal Button As PictureBox) As T
+        Main.CncListControl1.ListBox1.SelectedIndex = 0
+        Raise(Button, "OnClick", EventArgs.Empty)
+        Assert.True(WaitUntil(Function() OpenForms().OfType(Of T)().Any(Function(F) F.Visible)))
+        Return OpenForms().OfType(Of T)().First()
+    End Function
 End Module
