@@ -15,22 +15,31 @@ Public Class ConfigTests
             OnUiThread(Sub()
                            Dim Tab As TabForm = OpenConfig()
                            Dim Expected() As String = Lines(Server, "PC-DNC Plus COM port settings for M1")
+                           Dim Commands() As String = Lines(Server, "Command list for M2")
                            Tab.Baud_lst.SelectedIndex = 5
                            Tab.RadioButton2.Checked = True
                            Tab.CheckBox1.Checked = True
                            Tab.TextBox4.Text = "12"
                            Tab.TextBox68.Text = "/a" & vbCrLf & "/b"
+                           Tab.CheckBox6.Checked = True
+                           Tab.CheckBox22.Checked = True
+                           Tab.CheckBox29.Checked = True
                            Tab.Apply_button.PerformClick()
                            Expected(1) = "BAUD6"
                            Expected(4) = "2"
                            Expected(10) = "YES"
                            Expected(15) = "12"
+                           Expected(54) = "1"
+                           Expected(66) = "1"
+                           Commands(46) = "1"
                            Assert.Equal(Expected, Lines(Server, "PC-DNC Plus COM port settings for M1"))
                            Assert.Equal("/a,/b", Lines(Server, "Directory list for M1")(1))
-                           Assert.Equal(Lines(Server, "Command list for M2"), Lines(Server, "Command list for M1"))
+                           Assert.Equal(Commands, Lines(Server, "Command list for M1"))
                            Tab.IO_device_lst.SelectedIndex = 1
+                           Assert.False(Tab.CheckBox6.Checked Or Tab.CheckBox22.Checked Or Tab.CheckBox29.Checked)
                            Tab.IO_device_lst.SelectedIndex = 0
-                           Assert.Equal({"9600", "True", "True", "12", "/b"}, {Tab.Baud_lst.Text, Tab.RadioButton2.Checked.ToString(), Tab.CheckBox1.Checked.ToString(), Tab.TextBox4.Text, Tab.TextBox68.Lines(1)})
+                           Assert.Equal({"9600", "True", "True", "12", "/b", "True", "True", "True"}, {Tab.Baud_lst.Text, Tab.RadioButton2.Checked.ToString(), Tab.CheckBox1.Checked.ToString(), Tab.TextBox4.Text, Tab.TextBox68.Lines(1),
+                                                                                      Tab.CheckBox6.Checked.ToString(), Tab.CheckBox22.Checked.ToString(), Tab.CheckBox29.Checked.ToString()})
                            Assert.Empty(Messages)
                        End Sub)
         End Using
@@ -78,17 +87,21 @@ Public Class ConfigTests
                            Assert.Equal({"M1", "M2", "M4"}, Lines(Server, "PC-DNC Plus IO device list"))
                            Assert.Equal("P", Lines(Server, "Command list for M4")(0))
                            Assert.Equal("M4", Tab.IO_device_lst.Text)
-                           Tab.Reorder_button.PerformClick()
-                           Dim Reorder As Reorder_form = DNC_Interface_Prototype.My.MyProject.Forms.Reorder_form
-                           Reorder.ListBox1.SelectedIndex = 2
-                           Reorder.Up_button.PerformClick()
-                           Reorder.Save_button.PerformClick()
-                           Assert.Equal({"M1", "M4", "M2"}, Lines(Server, "PC-DNC Plus IO device list"))
-                           Assert.Equal(1, Tab.IO_device_lst.SelectedIndex)
                            Answers.Enqueue("Yes")
                            Tab.Delete_machine_button.PerformClick()
                            Assert.Equal({"M1", "M2"}, Lines(Server, "PC-DNC Plus IO device list"))
                            Assert.Equal({"M1", "M2"}, Tab.IO_device_lst.Items.Cast(Of String)())
+                           Tab.Reorder_button.PerformClick()
+                           Dim Reorder As Reorder_form = DNC_Interface_Prototype.My.MyProject.Forms.Reorder_form
+                           Reorder.ListBox1.SelectedIndex = 1
+                           Reorder.Up_button.PerformClick()
+                           Reorder.Save_button.PerformClick()
+                           Assert.Equal({"M2", "M1"}, Lines(Server, "PC-DNC Plus IO device list"))
+                           Assert.Equal(1, Tab.IO_device_lst.SelectedIndex)
+                           Tab.Cancel_button.PerformClick()
+                           Dim Main As Form1 = DNC_Interface_Prototype.My.MyProject.Forms.Form1
+                           Assert.Equal("M2", CType(Main.CncListControl1.ListBox1.Items(0), CncListControl.CncListItem).CncName)
+                           Assert.Equal("M2", OpenFunction(Of TabForm)(Main, Main.cmdConfig).IO_device_lst.Text)
                            Assert.Equal({"Machine 'M3' renamed to 'M4' in machine list", "Delete machine 'M4'"}, Messages)
                        End Sub)
         End Using

@@ -38,6 +38,17 @@ Public Class DiagnosticsTests
     End Sub
 
     <Fact>
+    Public Sub OpenAllPortsChangesEveryRowOfTheMachineList()
+        Using Server As New StandIn("M1", "M2", "M3")
+            OnUiThread(Sub()
+                           Dim Main As Form1 = LogOn()
+                           Open_diagnostics(Main).Button4.PerformClick()
+                           Assert.True(WaitUntil(Function() Main.CncListControl1.ListBox1.Items.Cast(Of CncListControl.CncListItem)().All(Function(I) I.Line2 = "Idle")))
+                       End Sub)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TextTypedInTerminalModeComesBackAndShowsInHex()
         Using Server As New StandIn("M1")
             OnUiThread(Sub()

@@ -130,7 +130,7 @@ Public Class ManageFilesTests
     End Sub
 
     <Fact>
-    Public Sub ToolBreakEditPutsTheKeptPartsAtTheTopOfTheQueueInFileOrder()
+    Public Sub ToolBreakEditRefusesOverlapsAndPutsTheKeptPartsAtTheTopOfTheQueueInFileOrderOnce()
         Using Server As New StandIn("M1")
             OnUiThread(Sub()
                            Dim Form As Manage_files_form = Open(Server, "a.nc", "b.nc")
@@ -145,16 +145,19 @@ Public Class ManageFilesTests
                                                     End Sub)
                            Form.ToolStripStatusLabel4.PerformClick()
                            Form.ToolStripStatusLabel3.PerformClick()
-                           Text.Select(Program.IndexOf("N20"), Program.IndexOf("N40") - Program.IndexOf("N20"))
+                           Text.Select(Program.IndexOf("N30"), Program.IndexOf("N40") - Program.IndexOf("N30"))
                            Form.ToolStripStatusLabel1.PerformClick()
-                           Text.Select(Program.IndexOf("N10"), 0)
+                           Text.Select(Program.IndexOf("X10"), Program.IndexOf("T2") - Program.IndexOf("X10"))
+                           Form.ToolStripStatusLabel1.PerformClick()
+                           Assert.Equal("This part overlaps a part already marked." & vbLf & "Mark a part that does not overlap it.", Messages(0))
+                           Text.Select(Program.IndexOf("N20"), 0)
                            Form.ToolStripStatusLabel2.PerformClick()
                            Form.ToolStripStatusLabel6.PerformClick()
                            Form.ToolStripStatusLabel6.PerformClick()
                            Dim Queue() As String = IO.File.ReadAllLines(Server.Path("Queue list for M1"))
                            Assert.Equal(2, Queue.Length)
                            Assert.EndsWith("Tool Break Edited file for M1", Queue(0))
-                           Assert.Equal("%|O1000|N20 T1 M6|N30 G1 X10|N50 G1 Y20|N60 M30|", IO.File.ReadAllText(Server.Path("Tool Break Edited file for M1")).Replace(vbCr, "").Replace(vbLf, "|"))
+                           Assert.Equal("%|O1000|N10 G0 X0|N30 G1 X10|N50 G1 Y20|N60 M30|", IO.File.ReadAllText(Server.Path("Tool Break Edited file for M1")).Replace(vbCr, "").Replace(vbLf, "|"))
                        End Sub)
         End Using
     End Sub

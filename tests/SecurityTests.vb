@@ -7,12 +7,12 @@ Public Class SecurityTests
     End Function
 
     <Fact>
-    Public Sub AnAddedUserLogsOnWithExactlyThePermissionsAndMachinesApplied()
+    Public Sub AnAddedUserWhoseNameBeginsAnotherLogsOnWithExactlyItsOwnPermissionsAndMachines()
         Using Server As New StandIn("M1", "M2")
             OnUiThread(Sub()
                            Dim Main As Form1 = LogOn()
                            Dim Config As TabForm = OpenSecurityTab(Main)
-                           Config.New_User_txt.Text = "Bob"
+                           Config.New_User_txt.Text = "Ad"
                            Config.Command4.PerformClick()
                            Config.Password_txt.Text = "pw"
                            Config.Password2_txt.Text = "pw"
@@ -23,9 +23,9 @@ Public Class SecurityTests
                            Config.Command3.PerformClick()
                            Assert.False(Config.Visible)
                            Main.Button1.PerformClick()
-                           AnswerLogon("Bob", "pw")
+                           AnswerLogon("Ad", "pw")
                            Main.Button1.PerformClick()
-                           Assert.Equal("Bob", Main.Label2.Text)
+                           Assert.Equal("Ad", Main.Label2.Text)
                            With Main.Client.Security
                                Assert.Equal({"M2"}, .PermittedMachineList.Take(.NumberOfPermittedMachines))
                                Assert.Equal({True, True, True}, {.Configurepermitted, .ToolBreakEditPermitted, .DeleteFilesPermitted})
@@ -60,21 +60,26 @@ Public Class SecurityTests
     End Sub
 
     <Fact>
-    Public Sub ADeletedUserIsRemovedFromTheServersSecurityFile()
+    Public Sub FourteenUsersAreWrittenWholeAndADeletedUserIsRemovedFromTheServersSecurityFile()
         Using Server As New StandIn("M1")
             OnUiThread(Sub()
                            Dim Main As Form1 = LogOn()
                            Dim Config As TabForm = OpenSecurityTab(Main)
-                           Config.New_User_txt.Text = "Bob"
-                           Config.Command4.PerformClick()
+                           Dim Names As New List(Of String) From {"Admin"}
+                           For Number As Integer = 1 To 13
+                               Config.New_User_txt.Text = "Operator of the night shift " & Number
+                               Names.Add(Config.New_User_txt.Text)
+                               Config.Command4.PerformClick()
+                           Next
                            Config.Command1.PerformClick()
                            Main.Client.Read_UserNames(Server.Share)
-                           Assert.Equal({"Admin", "Bob"}, Main.Client.Security.UserNames.Take(2))
+                           Assert.Equal(Names, Main.Client.Security.UserNames.Where(Function(N) N <> ""))
                            Config.User_lst.SelectedIndex = 1
                            Config.Command5.PerformClick()
                            Config.Command1.PerformClick()
                            Main.Client.Read_UserNames(Server.Share)
-                           Assert.Equal({"Admin|admin|All machines||255|127", ""}, Main.Client.Users.Take(2))
+                           Names.RemoveAt(1)
+                           Assert.Equal(Names, Main.Client.Security.UserNames.Where(Function(N) N <> ""))
                            Assert.Empty(Messages)
                        End Sub)
         End Using

@@ -59,6 +59,8 @@ Public Class SendReceiveTests
                            Dim Main As Form1 = LogOn()
                            Dim F As Receive_form = OpenFunction(Of Receive_form)(Main, Main.cmdReceive)
                            Assert.Equal(Folder(Server, "Receive"), F.ListBox1.SelectedItem)
+                           F.Button1.PerformClick()
+                           Assert.True(F.Visible)
                            F.TextBox1.Text = "O2000.nc"
                            F.RadioButton3.Checked = True
                            F.Button1.PerformClick()
@@ -69,19 +71,25 @@ Public Class SendReceiveTests
     End Sub
 
     <Fact>
-    Public Sub SendingAFileThatDoesNotExistQueuesNothing()
+    Public Sub SendingNoFileOrAFileThatDoesNotExistNowQueuesAndSendsNothing()
         Using Server As New StandIn("M1")
             Dim Gone As String = IO.Path.Combine(Folder(Server, "Send"), "Gone.nc")
+            Dim Waiting As String = IO.Path.Combine(Server.Share, "Waiting.nc")
             IO.File.WriteAllText(Gone, "%")
+            IO.File.WriteAllText(Waiting, "%")
+            IO.File.WriteAllText(Server.Path("Queue list for M1"), Waiting & " (DRIP FEED)" & vbCrLf)
             OnUiThread(Sub()
                            Dim Main As Form1 = LogOn()
                            Dim F As Send_file_form = OpenFunction(Of Send_file_form)(Main, Main.cmdSend)
+                           F.RadioButton6.Checked = True
+                           F.Button1.PerformClick()
+                           Assert.True(F.Visible)
                            F.ListView1.Items(0).Selected = True
                            IO.File.Delete(Gone)
                            F.Button1.PerformClick()
-                           Assert.Contains("Client exception:  File " & Folder(Server, "Send") & "\Gone.nc not found", Messages)
-                           Assert.Equal("", IO.File.ReadAllText(Server.Path("Queue list for M1")))
-                           Assert.True(Main.Client.Queue(0, 0) = "")
+                           Assert.Equal({"Client exception:  File " & Folder(Server, "Send") & "\Gone.nc not found"}, Messages)
+                           Assert.False(WaitUntil(Function() IO.Directory.GetFiles(IO.Path.Combine(Server.Share, "CNC memory", "M1")).Length > 0, 3))
+                           Assert.Equal({Waiting & " (DRIP FEED)"}, IO.File.ReadAllLines(Server.Path("Queue list for M1")))
                        End Sub)
         End Using
     End Sub

@@ -7,6 +7,7 @@ Public Class Diagnostics_form
     Private Sub Diagnostics_form_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         If Not Me.Visible Then Exit Sub
         Form1.DiagnosticsFormIsOpen = True
+        Form1.Terminal_RX_data = ""
         Me.Text = Form1.Caption(410) & MachineNameSelected
         Label1.Text = Form1.Caption(410) & MachineNameSelected
         GroupBox1.Text = Form1.Caption(414)
@@ -33,6 +34,7 @@ Public Class Diagnostics_form
 
     Private Sub Diagnostics_form_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Form1.DiagnosticsFormIsOpen = False
+        If TextBox3.Enabled Then Form1.Client.PortCommand(MachineSelected).ExitTerminalMode = True
         Form1.Unselect_Functions()
     End Sub
 

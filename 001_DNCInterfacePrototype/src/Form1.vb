@@ -487,10 +487,10 @@ Public Class Form1
     End Sub
 
     Private Sub Client_Machine_status_changed(ByVal Machine_index As Integer, ByVal MachineName As String, ByVal Status As String) Handles Client.Machine_status_changed
-        ' StatusChanged holds a single index. A later event overwrites an unprocessed earlier one,
-        ' so only the last machine reported is redrawn on the next Status_changed_timer tick.
+        ' Each machine reported is marked in StatusChangeQueue and redrawn on the next
+        ' Status_changed_timer tick.
         If StatusChanged = -1 Then System.Threading.Thread.Sleep(150)
-        StatusChanged = Machine_index
+        StatusChangeQueue(Machine_index) = MachineName
 
     End Sub
 
@@ -509,13 +509,13 @@ Public Class Form1
 
     Private Sub Client_Port_status_changed(ByVal Machine_index As Integer, ByVal MachineName As String, ByVal Status As String) Handles Client.Port_status_changed
         If StatusChanged = -1 Then System.Threading.Thread.Sleep(150)
-        StatusChanged = Machine_index
+        StatusChangeQueue(Machine_index) = MachineName
 
     End Sub
 
     Private Sub Client_QueueChanged(ByVal Machine_index As Integer, ByVal MachineName As String) Handles Client.QueueChanged
         If StatusChanged = -1 Then System.Threading.Thread.Sleep(150)
-        StatusChanged = Machine_index
+        StatusChangeQueue(Machine_index) = MachineName
     End Sub
 
     Private Sub Client_Security_log_changed() Handles Client.Security_log_changed
@@ -534,10 +534,17 @@ Public Class Form1
     End Sub
 
     Private Sub Timer3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Status_changed_timer.Tick
+        Dim Token As Integer
         If Not (StatusChanged = -1) Then
             Update_treeview_item(StatusChanged)
             StatusChanged = -1
         End If
+        For Token = 0 To 128
+            If StatusChangeQueue(Token) <> "" Then
+                StatusChangeQueue(Token) = ""
+                Update_treeview_item(Token)
+            End If
+        Next
 
     End Sub
 
@@ -747,6 +754,7 @@ Public Class Form1
         logonElapsedtime = 0
         Hide_functions()
         LockControls = True
+        If Client.Security.MachineListShowsBlank Then CncListControl1.ClearItems()
         Client.Disconnect()
         Me.Text = Client.Caption(84)
     End Sub
@@ -822,26 +830,7 @@ Public Class Form1
             Label1.Text = Client.Caption(80)
             Label2.Text = SelectedUserName
             Read_Language_File()
-            CncListControl1.BeginUpdate()
-            CncListControl1.ClearItems()
-            CncListControl1.BackColor = Color.Aquamarine
-            dummy(0) = ""
-            ' A count of 0 is raised to 1 on the server object itself, so both loops below run at
-            ' least once.
-            If Client.Server.MaxNumberOfMachines = 0 Then Client.Server.MaxNumberOfMachines = 1
-            For token1 = 0 To Client.Server.MaxNumberOfMachines - 1
-                ' Machines with empty names get no list row. Update_treeview_item is still called
-                ' for every index below.
-                If Client.Machine_list(token1) <> "" Then
-                    CncListControl1.AddItem(New CncListControl.CncListItem(Client.Machine_list(token1), CncListControl.PortStatusType.Idle, Client.PortStatus(token1), Client.MachineStatus(token1), dummy, True, False, CncListControl.MonitoringStatusType.No_Monitoring))
-                End If
-            Next
-            CncListControl1.ListBGColor = Brushes.White
-            CncListControl1.ListSelectedColor = Brushes.White
-            CncListControl1.EndUpdate()
-            For token1 = 0 To Client.Server.MaxNumberOfMachines - 1
-                Update_treeview_item(token1)
-            Next
+            Fill_machine_list()
             ' Controls start locked after logon. Selecting a machine calls Unselect_Functions,
             ' which unlocks them.
             Hide_functions()
@@ -849,6 +838,33 @@ Public Class Form1
             MsgBox(ex.Message)
         End Try
 
+    End Sub
+    ''' <summary>
+    ''' Lists the server's machines, as LogOn does and as TabForm does when it closes.
+    ''' </summary>
+    Public Sub Fill_machine_list()
+        Dim token1 As Integer = 0
+        Dim dummy(0) As String
+        CncListControl1.BeginUpdate()
+        CncListControl1.ClearItems()
+        CncListControl1.BackColor = Color.Aquamarine
+        dummy(0) = ""
+        ' A count of 0 is raised to 1 on the server object itself, so both loops below run at
+        ' least once.
+        If Client.Server.MaxNumberOfMachines = 0 Then Client.Server.MaxNumberOfMachines = 1
+        For token1 = 0 To Client.Server.MaxNumberOfMachines - 1
+            ' Machines with empty names get no list row. Update_treeview_item is still called
+            ' for every index below.
+            If Client.Machine_list(token1) <> "" Then
+                CncListControl1.AddItem(New CncListControl.CncListItem(Client.Machine_list(token1), CncListControl.PortStatusType.Idle, Client.PortStatus(token1), Client.MachineStatus(token1), dummy, True, False, CncListControl.MonitoringStatusType.No_Monitoring))
+            End If
+        Next
+        CncListControl1.ListBGColor = Brushes.White
+        CncListControl1.ListSelectedColor = Brushes.White
+        CncListControl1.EndUpdate()
+        For token1 = 0 To Client.Server.MaxNumberOfMachines - 1
+            Update_treeview_item(token1)
+        Next
     End Sub
     Private Sub CncListControl1_Load_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CncListControl1.Load
 

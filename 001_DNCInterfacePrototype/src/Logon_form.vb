@@ -92,6 +92,8 @@ Public Class Logon_form
     Private Sub Delete_button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Delete_button.Click
         If ListView1.SelectedIndices.Count = 0 Then Exit Sub
         Form1.ListOfServers(ListView1.SelectedIndices(0)) = ""
+        EditIndex = -1
+        GroupBox1.Visible = False
         Save_server_list()
     End Sub
 

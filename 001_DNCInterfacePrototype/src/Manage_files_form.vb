@@ -799,10 +799,10 @@ Partial Public Class Manage_files_form
             ' ToolBreakIndex is UInteger, so ToolBreakIndex - 1 widens to Long. With no ranges
             ' stored it is -1, and the loop runs zero times instead of overflowing.
             For Index = 0 To ToolBreakIndex - 1 'Dont go off the end.  Tool_break contains desired info
-                If (start < Tool_break(0, Index) And ending > Tool_break(1, Index)) Or _
-                    (start < Tool_break(1, Index) And ending > Tool_break(1, Index)) Or _
-                    (start > Tool_break(0, Index) And ending < Tool_break(1, Index)) Or _
-                    (start <= Tool_break(0, Index) And ending >= Tool_break(1, Index)) Then
+                If (start < Tool_break(0, Index) And ending > Tool_break(0, Index) + Tool_break(1, Index)) Or _
+                    (start < Tool_break(0, Index) + Tool_break(1, Index) And ending > Tool_break(0, Index) + Tool_break(1, Index)) Or _
+                    (start > Tool_break(0, Index) And ending < Tool_break(0, Index) + Tool_break(1, Index)) Or _
+                    (start <= Tool_break(0, Index) And ending >= Tool_break(0, Index) + Tool_break(1, Index)) Then
                     MsgBox(Manage_files_captions(32) & vbLf & Manage_files_captions(33), MsgBoxStyle.Exclamation, Manage_files_captions(34))
                     ' A rejected selection stores nothing, but the timer is still armed so the
                     ' button shows raised again.
@@ -838,10 +838,10 @@ Partial Public Class Manage_files_form
             start = 0
             ending = RichTextBox1.SelectionStart
             For Index = 0 To ToolBreakIndex - 1 'Dont go off the end.  Tool_break contains desired info
-                If (start < Tool_break(0, Index) And ending > Tool_break(1, Index)) Or _
-                    (start < Tool_break(1, Index) And ending > Tool_break(1, Index)) Or _
-                    (start > Tool_break(0, Index) And ending < Tool_break(1, Index)) Or _
-                    (start <= Tool_break(0, Index) And ending >= Tool_break(1, Index)) Then
+                If (start < Tool_break(0, Index) And ending > Tool_break(0, Index) + Tool_break(1, Index)) Or _
+                    (start < Tool_break(0, Index) + Tool_break(1, Index) And ending > Tool_break(0, Index) + Tool_break(1, Index)) Or _
+                    (start > Tool_break(0, Index) And ending < Tool_break(0, Index) + Tool_break(1, Index)) Or _
+                    (start <= Tool_break(0, Index) And ending >= Tool_break(0, Index) + Tool_break(1, Index)) Then
                     MsgBox(Manage_files_captions(32) & vbLf & Manage_files_captions(33), MsgBoxStyle.Exclamation, Manage_files_captions(34))
                     Timer1.Enabled = True
                     Exit Sub
@@ -883,10 +883,10 @@ Partial Public Class Manage_files_form
             ending = RichTextBox1.TextLength
 
             For Index = 0 To ToolBreakIndex - 1 'Dont go off the end.  Tool_break contains desired info
-                If (start < Tool_break(0, Index) And ending > Tool_break(1, Index)) Or _
-                    (start < Tool_break(1, Index) And ending > Tool_break(1, Index)) Or _
-                    (start > Tool_break(0, Index) And ending < Tool_break(1, Index)) Or _
-                    (start <= Tool_break(0, Index) And ending >= Tool_break(1, Index)) Then
+                If (start < Tool_break(0, Index) And ending > Tool_break(0, Index) + Tool_break(1, Index)) Or _
+                    (start < Tool_break(0, Index) + Tool_break(1, Index) And ending > Tool_break(0, Index) + Tool_break(1, Index)) Or _
+                    (start > Tool_break(0, Index) And ending < Tool_break(0, Index) + Tool_break(1, Index)) Or _
+                    (start <= Tool_break(0, Index) And ending >= Tool_break(0, Index) + Tool_break(1, Index)) Then
                     MsgBox(Manage_files_captions(32) & vbLf & Manage_files_captions(33), MsgBoxStyle.Exclamation, Manage_files_captions(34))
                     Timer1.Enabled = True
                     Exit Sub

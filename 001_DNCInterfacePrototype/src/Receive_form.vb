@@ -53,6 +53,7 @@ Public Class Receive_form
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         'RECEIVE
         Dim Fname As String = SelectedPath & "\" & TextBox1.Text
+        If TextBox1.Text = "" Then Exit Sub
         If RadioButton1.Checked Then Form1.Client.ReceiveUntilTimeout(MachineNameSelected, Fname)
         If RadioButton2.Checked Then Form1.Client.ReceiveUntilPercent(MachineNameSelected, Fname)
         If RadioButton3.Checked Then Form1.Client.ReceiveUntilReset(MachineNameSelected, Fname)

@@ -50,6 +50,7 @@ Partial Public Class TabForm
         If Not Leave_security() Then e.Cancel = True : Exit Sub
         ' Clears the flag set in Load and passes the current machine index back to Form1.
         Form1.SubMenuShown = False
+        Form1.Fill_machine_list()
         Form1.StatusChanged = Machineselected
         Form1.Unselect_Functions()
     End Sub

@@ -75,6 +75,8 @@ Partial Public Class TabForm
     ''' SerialConfigs, CommandConfigs or DirectoryConfigs and the index; a radio button also names
     ''' the value it stands for. The baud rate (S1) and the halt and reset check box (S14) are done
     ''' apart.
+    ''' The settings that PlusClient names no place for are kept in its unnamed, empty slots S52 to
+    ''' S68 and C38 on, in caption order.
     ''' </summary>
     Const Setting_places As String = "S0 S4=1 S4=2 S2=1 S2=2 S5=1 S5=2 S5=3 S5=0 S3=0/7 S3=1/7 S3=2/7 S3=3/7 S6=%LF S6=%LFCR " & _
         "S6=%CR S6=%CRLF S6=% S7 S9=NO S9=YES S10 S11 S12 S14 " & _
@@ -82,7 +84,8 @@ Partial Public Class TabForm
         "C0 C1 C2 C3 C4 C8 C11 C21 C12 C15 C16 C17 C19 C22 C23 C24 C9 C10 C14 C13 C18 C20 C25 C31 C33 C26 C27 C29 C30 C34 C36 " & _
         "C37=0 C37=1 C37=2 C37=3 C28 C5 C6 C7 " & _
         "D1 D2 D7 D8 D9 D10 S48 D12 D13 D3 D4 D14 D15 D16 D17 " & _
-        "D0=Windows D0=DOS S44 D5 D6 D11 D18 D20 D21 D19 S45 D22 D26 D28 S47=1 S47=0 D25"
+        "D0=Windows D0=DOS S44 D5 D6 D11 D18 D20 D21 D19 S45 D22 D26 D28 S47=1 S47=0 D25 " & _
+        "S52 S53 S54 S55 S56 S57 S58 S59 S60 S61 S62 S63 S64 S65 S66 S67 S68 C38 C39 C40 C41 C42 C43 C44 C45 C46"
 
     Private Function Setting_controls() As Control()
         Return New Control() {COM_lst, RadioButton1, RadioButton2, RadioButton3, RadioButton4, RadioButton5, RadioButton6, _
@@ -97,7 +100,10 @@ Partial Public Class TabForm
             TextBox68, TextBox69, TextBox47, TextBox55, CheckBox43, CheckBox44, CheckBox45, CheckBox46, TextBox48, TextBox49, TextBox50, _
             TextBox51, TextBox52, TextBox53, TextBox54, _
             RadioButton26, RadioButton27, TextBox56, TextBox57, TextBox58, TextBox59, TextBox60, TextBox61, TextBox62, TextBox63, _
-            TextBox64, TextBox65, TextBox66, TextBox67, RadioButton28, RadioButton29, ComboBox1}
+            TextBox64, TextBox65, TextBox66, TextBox67, RadioButton28, RadioButton29, ComboBox1, _
+            CheckBox3, TextBox8, CheckBox6, CheckBox7, CheckBox8, CheckBox10, CheckBox11, CheckBox12, CheckBox13, CheckBox14, CheckBox17, _
+            CheckBox18, CheckBox19, CheckBox20, CheckBox22, CheckBox23, CheckBox24, CheckBox25, CheckBox26, CheckBox27, CheckBox28, CheckBox30, _
+            CheckBox31, CheckBox32, CheckBox34, CheckBox29}
     End Function
 
     Private Function Configs(ByVal Place As String) As String()
@@ -195,7 +201,12 @@ Partial Public Class TabForm
         TextBox50.TextChanged, TextBox51.TextChanged, TextBox52.TextChanged, TextBox53.TextChanged, TextBox54.TextChanged, TextBox55.TextChanged, _
         TextBox56.TextChanged, TextBox57.TextChanged, TextBox58.TextChanged, TextBox59.TextChanged, TextBox60.TextChanged, TextBox61.TextChanged, _
         TextBox62.TextChanged, TextBox63.TextChanged, TextBox64.TextChanged, TextBox65.TextChanged, TextBox66.TextChanged, TextBox67.TextChanged, _
-        TextBox68.TextChanged, TextBox69.TextChanged
+        TextBox68.TextChanged, TextBox69.TextChanged, CheckBox3.CheckedChanged, TextBox8.TextChanged, CheckBox6.CheckedChanged, CheckBox7.CheckedChanged, _
+        CheckBox8.CheckedChanged, CheckBox10.CheckedChanged, CheckBox11.CheckedChanged, CheckBox12.CheckedChanged, CheckBox13.CheckedChanged, _
+        CheckBox14.CheckedChanged, CheckBox17.CheckedChanged, CheckBox18.CheckedChanged, CheckBox19.CheckedChanged, CheckBox20.CheckedChanged, _
+        CheckBox22.CheckedChanged, CheckBox23.CheckedChanged, CheckBox24.CheckedChanged, CheckBox25.CheckedChanged, CheckBox26.CheckedChanged, _
+        CheckBox27.CheckedChanged, CheckBox28.CheckedChanged, CheckBox29.CheckedChanged, CheckBox30.CheckedChanged, CheckBox31.CheckedChanged, _
+        CheckBox32.CheckedChanged, CheckBox34.CheckedChanged
         If Not InitialBoot Then ChangeMade = True
     End Sub
 

@@ -989,7 +989,7 @@ Public Class PlusClient
         Caption(82) = "You are client #"
         Caption(83) = " on server "
         Caption(84) = "You are not logged on to a PC-DNC Pro Service ..."
-        Caption(85) = "Spare"
+        Caption(85) = "Display Server PC name"
         Caption(86) = "Spare"
         Caption(87) = "Spare"
         Caption(88) = "Spare"
@@ -1372,13 +1372,13 @@ Public Class PlusClient
         Caption(475) = "Clear"
         Caption(476) = "Done"
         Caption(477) = "Refresh file list"
-        Caption(478) = "Spare"
-        Caption(479) = "Spare"
-        Caption(480) = "Spare"
-        Caption(481) = "Spare"
-        Caption(482) = "Spare"
-        Caption(483) = "Spare"
-        Caption(484) = "Spare"
+        Caption(478) = "This part overlaps a part already marked."
+        Caption(479) = "Mark a part that does not overlap it."
+        Caption(480) = "Tool Break Edit"
+        Caption(481) = "The kept parts are shown in the order of the file."
+        Caption(482) = "Press Done again to put them at the top of the queue."
+        Caption(483) = "The edited file has been put at the top of the queue"
+        Caption(484) = "of this machine."
         Caption(485) = "Spare"
         Caption(486) = "Spare"
         Caption(487) = "Spare"
@@ -3108,6 +3108,7 @@ Public Class PlusClient
                 End If
             Next i
 
+            ReDim tbuf(tlen - 1)
             tlen = 0
 
             'Encode each string and put it into the byte buffers
@@ -3460,7 +3461,7 @@ Public Class PlusClient
             'Load security data for selected user
             i = 0
             Do
-                If User = Mid(Users(i), 1, Len(User)) Then
+                If User & "|" = Mid(Users(i), 1, Len(User) + 1) Then
                     t = Users(i)
                     Exit Do
                 End If
@@ -3767,6 +3768,7 @@ Public Class PlusClient
                 backup_machine_list(0) = MachineName
             End If
 
+            DirectoryListWatcher.EnableRaisingEvents = False
             For i = 0 To 128
                 If Not backup_machine_list(i) = "" Then
 
@@ -3787,6 +3789,7 @@ Public Class PlusClient
                     If System.IO.File.Exists(OriginalFile) Then System.IO.File.Copy(OriginalFile, CopyToFile, True)
                 End If
             Next i
+            DirectoryListWatcher.EnableRaisingEvents = True
 
             CopyToFile = Server.Path & "\PC-DNC Plus IO device list"
             OriginalFile = Path & "\PC-DNC Plus IO device list"

@@ -4,16 +4,14 @@ Module PlusServer
     Dim Share As String = ""
     Dim Terminal As New List(Of String)
     Dim Renewed As New Dictionary(Of String, DateTime)
+    Dim Serial As String = "COM1|BAUD3|1|0/7|1|3|%CRLF|%|YES|YES|NO|5|YES|NO||7|3|0|0|0|0|0|1|0|NO|2|<18>|%|0|0|0||1|1|0|0|0|1|0||0|0||0|0||0|0|0|2|1|CTS" & New String("|"c, 19) & "0|0|0|0|120"
+    Dim Commands As String = "O|:|GET-||PUT-|BEGIN|FINISH|PROG||:|\|||1|YES|10|||1||1|RESET||||0||||LAUNCH-||0||0|0||0|0" & New String("|"c, 48) & "1|0||0|0"
 
     Sub Main(ByVal args() As String)
         Dim Admin As String = "Admin"
         Dim Password As String = "admin"
         Dim PcName As String = My.Computer.Name
         Dim Machines As New List(Of String)
-        Dim Serial As String = "COM1|BAUD3|1|0/7|1|3|%CRLF|%|YES|YES|NO|5|YES|NO||7|3|0|0|0|0|0|1|0|NO|2|<18>|%|0|0|0||1|1|0|0|0|1|0||0|0||0|0||0|0|0|2|1|CTS" & New String("|"c, 19) & "0|0|0|0|120"
-        Dim Commands As String = "O|:|GET-||PUT-|BEGIN|FINISH|PROG||:|\|||1|YES|10|||1||1|RESET||||0||||LAUNCH-||0||0|0||0|0" & New String("|"c, 48) & "1|0||0|0"
-        Dim Send As String = ""
-        Dim Receive As String = ""
 
         For Each a As String In args
             If a.StartsWith("admin=") Then
@@ -36,17 +34,7 @@ Module PlusServer
         Write_if_missing("Security log", "")
         Write_if_missing("Exception.log", "")
         For Each M As String In Machines
-            Send = IO.Path.Combine(Share, "Files", M, "Send")
-            Receive = IO.Path.Combine(Share, "Files", M, "Receive")
-            IO.Directory.CreateDirectory(Send)
-            IO.Directory.CreateDirectory(Receive)
-            IO.Directory.CreateDirectory(Memory(M))
-            Write_if_missing("Directory list for " & M, "Windows|" & Receive & "|" & Send & "|O8888|O8889|||||0|1|.BIN|0|||||||.MAZ|||||False|Fusion|0||0|")
-            Write_if_missing("PC-DNC Plus COM port settings for " & M, Serial)
-            Write_if_missing("Command list for " & M, Commands)
-            Write_if_missing("Status of " & M, "Closed|Idle")
-            Write_if_missing("Queue list for " & M, "")
-            Write_if_missing("Activity file for " & M, "")
+            Set_up(M)
         Next
 
         Console.WriteLine("PlusServer ready at " & Share)
@@ -66,6 +54,23 @@ Module PlusServer
     Function Memory(ByVal M As String) As String
         Return IO.Path.Combine(Share, "CNC memory", M)
     End Function
+
+    ''' <summary>
+    ''' Gives a machine the files and folders that it lacks, as the server does for each machine in its list.
+    ''' </summary>
+    Sub Set_up(ByVal M As String)
+        Dim Send As String = IO.Path.Combine(Share, "Files", M, "Send")
+        Dim Receive As String = IO.Path.Combine(Share, "Files", M, "Receive")
+        IO.Directory.CreateDirectory(Send)
+        IO.Directory.CreateDirectory(Receive)
+        IO.Directory.CreateDirectory(Memory(M))
+        Write_if_missing("Directory list for " & M, "Windows|" & Receive & "|" & Send & "|O8888|O8889|||||0|1|.BIN|0|||||||.MAZ|||||False|Fusion|0||0|")
+        Write_if_missing("PC-DNC Plus COM port settings for " & M, Serial)
+        Write_if_missing("Command list for " & M, Commands)
+        Write_if_missing("Status of " & M, "Closed|Idle")
+        Write_if_missing("Queue list for " & M, "")
+        Write_if_missing("Activity file for " & M, "")
+    End Sub
 
     Sub Write_if_missing(ByVal Name As String, ByVal Lines As String)
         If Lines <> "" Then Lines = Lines.Replace("|", vbCrLf) & vbCrLf
@@ -95,6 +100,12 @@ Module PlusServer
         Dim Text() As String
         Dim Line As String = ""
 
+        ' A machine that a client adds is set up once the list has stood for a second, after the client has copied its settings.
+        If IO.File.GetLastWriteTime(F("PC-DNC Plus IO device list")) < Now.AddSeconds(-1) Then
+            For Each M As String In IO.File.ReadAllLines(F("PC-DNC Plus IO device list"))
+                If M <> "" Then Set_up(M)
+            Next
+        End If
         For Each Token As String In Renewed.Keys.ToList()
             If Not IO.File.Exists(F(Token)) Then Renewed.Remove(Token)
         Next
