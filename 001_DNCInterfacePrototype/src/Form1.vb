@@ -772,13 +772,11 @@ Public Class Form1
     Private Sub LogOn()
         Dim BackSlash1 As String = ""
         Dim BackSlash2 As String = ""
-        Dim token1 As Integer = 0
         Dim token2 As Integer = 0
         Dim newServerpath As String
         Dim newUserName As String = ""
         Dim foldername As String = ""
         Dim tagline As String = ""
-        Dim dummy(0) As String
         Try
             Me.Text = Client.Caption(79)
             Logon_form.ShowDialog()

@@ -4,6 +4,7 @@ Module PlusServer
     Dim Share As String = ""
     Dim Terminal As New List(Of String)
     Dim Renewed As New Dictionary(Of String, DateTime)
+    Dim Listed As DateTime
     Dim Serial As String = "COM1|BAUD3|1|0/7|1|3|%CRLF|%|YES|YES|NO|5|YES|NO||7|3|0|0|0|0|0|1|0|NO|2|<18>|%|0|0|0||1|1|0|0|0|1|0||0|0||0|0||0|0|0|2|1|CTS" & New String("|"c, 19) & "0|0|0|0|120"
     Dim Commands As String = "O|:|GET-||PUT-|BEGIN|FINISH|PROG||:|\|||1|YES|10|||1||1|RESET||||0||||LAUNCH-||0||0|0||0|0" & New String("|"c, 48) & "1|0||0|0"
 
@@ -100,11 +101,13 @@ Module PlusServer
         Dim Text() As String
         Dim Line As String = ""
 
-        ' A machine that a client adds is set up once the list has stood for a second, after the client has copied its settings.
-        If IO.File.GetLastWriteTime(F("PC-DNC Plus IO device list")) < Now.AddSeconds(-1) Then
+        ' A machine that a client adds is set up once the changed list has stood for a second, after the client has copied its settings.
+        Dim Changed As DateTime = IO.File.GetLastWriteTime(F("PC-DNC Plus IO device list"))
+        If Changed <> Listed And Changed < Now.AddSeconds(-1) Then
             For Each M As String In IO.File.ReadAllLines(F("PC-DNC Plus IO device list"))
                 If M <> "" Then Set_up(M)
             Next
+            Listed = Changed
         End If
         For Each Token As String In Renewed.Keys.ToList()
             If Not IO.File.Exists(F(Token)) Then Renewed.Remove(Token)
