@@ -86,6 +86,12 @@ Public Class LogonTests
                            ClickMenu(Main.CncListControl1.ContextMenuStrip1, 5)
                            Assert.Equal("", IO.File.ReadAllText(Server.Path("Queue list for M1")))
                            Assert.True(WaitUntil(Function() CType(Main.CncListControl1.ListBox1.Items(0), CncListControl.CncListItem).QueueList(0) = ""))
+                           Dim Timing As String = Main.Client_scratchpad_directory.Replace("\", "/") & "/Cycle_time_pro.exe"
+                           IO.File.WriteAllText(Timing, "#!/bin/sh" & vbLf & "echo ""$@"" > ""$0.args""" & vbLf)
+                           Process.Start("chmod", "+x """ & Timing & """").WaitForExit()
+                           Main.CncListControl1.ContextMenuStrip1.Show(Main.CncListControl1, New Drawing.Point(10, 10))
+                           ClickMenu(Main.CncListControl1.ContextMenuStrip1, 6)
+                           Assert.True(WaitUntil(Function() IO.File.Exists(Timing & ".args") AndAlso IO.File.ReadAllText(Timing & ".args") = "M1|" & Main.Server_scratchpad_directory & vbLf))
                        End Sub)
         End Using
     End Sub

@@ -161,4 +161,27 @@ Public Class ManageFilesTests
                        End Sub)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub ToolBreakEditForgetsMarksMadeBeforeTheStripWasShownAgainAndKeepsNothingForAnEmptyPart()
+        Using Server As New StandIn("M1")
+            OnUiThread(Sub()
+                           Dim Form As Manage_files_form = Open(Server, "a.nc")
+                           Dim Text As RichTextBox = Form.RichTextBox1
+                           SelectFile(Form, "a.nc")
+                           Form.Button8.PerformClick()
+                           Text.Select(Program.IndexOf("N30"), Program.IndexOf("N40") - Program.IndexOf("N30"))
+                           Form.ToolStripStatusLabel1.PerformClick()
+                           Form.Button8.PerformClick()
+                           Form.Button8.PerformClick()
+                           Text.Select(0, 0)
+                           Form.ToolStripStatusLabel2.PerformClick()
+                           Text.Select(Program.IndexOf("N50"), Program.IndexOf("N60") - Program.IndexOf("N50"))
+                           Form.ToolStripStatusLabel1.PerformClick()
+                           Form.ToolStripStatusLabel6.PerformClick()
+                           Assert.Equal("N50 G1 Y20" & vbLf, Text.Text)
+                           Assert.Single(Messages)
+                       End Sub)
+        End Using
+    End Sub
 End Class

@@ -80,6 +80,12 @@ Public Class SecurityTests
                            Main.Client.Read_UserNames(Server.Share)
                            Names.RemoveAt(1)
                            Assert.Equal(Names, Main.Client.Security.UserNames.Where(Function(N) N <> ""))
+                           Do While Config.User_lst.Items.Count > 0
+                               Config.Command5.PerformClick()
+                           Loop
+                           Config.Command1.PerformClick()
+                           Config.Command2.PerformClick()
+                           Assert.Equal(0, Config.User_lst.Items.Count)
                            Assert.Empty(Messages)
                        End Sub)
         End Using

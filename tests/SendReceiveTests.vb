@@ -33,6 +33,10 @@ Public Class SendReceiveTests
                            Q.Button6.PerformClick()
                            Assert.Equal({Send & "P2.nc", Send & "P3.nc (DRIP FEED)", Send & "P1.nc"}, IO.File.ReadAllLines(Server.Path("Queue list for M1")))
                            Assert.False(Main.LockControls)
+                           IO.File.WriteAllLines(Server.Path("Queue list for M1"), {Send & "P2.nc", "", Send & "P1.nc"})
+                           Assert.True(WaitUntil(Function() Main.Client.Queue(0, 1) = ""))
+                           Q = OpenFunction(Of Manage_queue)(Main, Main.CmdManageQueue)
+                           Assert.Equal({"P1.nc", Folder(Server, "Send")}, {Q.ListView1.Items(1).Text, Q.ListView1.Items(1).SubItems(1).Text})
                            Assert.Empty(Messages)
                        End Sub)
         End Using

@@ -11,6 +11,11 @@ Public Class CncListControl
     Event ItemDoubleClick(ByVal selectedIndex As Integer, ByVal selectedItem As CncListItem)
     Private internalFilterString As String = ""
     Private internalBackgroundColor, internalForegroundColor As Brush
+    ' The fonts of an item's text, made once and used by every draw.
+    Private ReadOnly NameFont As New Font(FontFamily.GenericSansSerif, 16, FontStyle.Bold)
+    Private ReadOnly LineFont As New Font(FontFamily.GenericSansSerif, 8, FontStyle.Regular)
+    Private ReadOnly QueueFont As New Font(FontFamily.GenericSansSerif, 12, FontStyle.Bold)
+    Private ReadOnly InboxFont As New Font(FontFamily.GenericSansSerif, 12, FontStyle.Regular)
 
     Public RightClickSelection As String
 
@@ -245,6 +250,8 @@ Public Class CncListControl
     Private Sub DrawItemHandler(ByVal sender As Object, ByVal e As DrawItemEventArgs)
         ' Draw the background of the ListBox control for each item.
         e.DrawBackground()
+        ' An empty list is drawn with index -1, which has no item.
+        If e.Index < 0 Then Exit Sub
         Dim thisItem As CncListItem = CType(ListBox1.Items(e.Index), CncListItem)
 
         ' ListSelectedColor has no default, so it must be set before any item is drawn selected.
@@ -261,13 +268,13 @@ Public Class CncListControl
         End If
 
         'Line 1
-        e.Graphics.DrawString(thisItem.CncName, New Font(FontFamily.GenericSansSerif, 16, FontStyle.Bold), New SolidBrush(Color.Black), e.Bounds.Left + 68, 5 + e.Bounds.Top)
+        e.Graphics.DrawString(thisItem.CncName, NameFont, Brushes.Black, e.Bounds.Left + 68, 5 + e.Bounds.Top)
 
         'Line 2
-        e.Graphics.DrawString(thisItem.Line2, New Font(FontFamily.GenericSansSerif, 8, FontStyle.Regular), New SolidBrush(Color.Black), e.Bounds.Left + 70, e.Bounds.Top + 30)
+        e.Graphics.DrawString(thisItem.Line2, LineFont, Brushes.Black, e.Bounds.Left + 70, e.Bounds.Top + 30)
 
         'Line 3
-        e.Graphics.DrawString(thisItem.Line3, New Font(FontFamily.GenericSansSerif, 8, FontStyle.Regular), New SolidBrush(Color.Black), e.Bounds.Left + 70, e.Bounds.Top + 45)
+        e.Graphics.DrawString(thisItem.Line3, LineFont, Brushes.Black, e.Bounds.Left + 70, e.Bounds.Top + 45)
 
         Dim queueNum As Int16 = GetQueueCount(thisItem.QueueList)
         Dim queueInfile As String = ""
@@ -276,7 +283,7 @@ Public Class CncListControl
         Else
             queueInfile = queueNum.ToString.Trim & " files in queue"
         End If
-        e.Graphics.DrawString(queueInfile, New Font(FontFamily.GenericSansSerif, 12, FontStyle.Bold), New SolidBrush(Color.Black), e.Bounds.Right - 160, e.Bounds.Top + 8)
+        e.Graphics.DrawString(queueInfile, QueueFont, Brushes.Black, e.Bounds.Right - 160, e.Bounds.Top + 8)
 
         Dim infileCount As Int16 = thisItem.InfileCount
         ' An InfileCount of -1 marks a missing inbox. The constructor never sets InfileCount, so
@@ -288,7 +295,7 @@ Public Class CncListControl
             queueInfile = Str(infileCount) & " Inbox files"
         End If
 
-        e.Graphics.DrawString(queueInfile, New Font(FontFamily.GenericSansSerif, 12, FontStyle.Regular), New SolidBrush(Color.Red), e.Bounds.Right - 160, e.Bounds.Top + 32)
+        e.Graphics.DrawString(queueInfile, InboxFont, Brushes.Red, e.Bounds.Right - 160, e.Bounds.Top + 32)
 
         Dim thisImage As Image
 
@@ -353,7 +360,7 @@ Public Class CncListControl
 
     ''' <summary>
     ''' Menu items are matched by their text against Form1.Caption, so those captions must be
-    ''' distinct. Any exception raised while handling the click is swallowed.
+    ''' distinct. Any exception raised while handling the click is shown in a message box.
     ''' </summary>
     Private Sub ContextMenuStrip1_ItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles ContextMenuStrip1.ItemClicked
 
@@ -384,12 +391,13 @@ Public Class CncListControl
                     Form1.Client.ClearQueue(Form1.Client.Machine_list(Form1.MachineSelected - 1))
                     Form1.StatusChanged = Form1.MachineSelected - 1
                 Case Form1.Caption(26) 'tool timing command for monitoring process
-                    ShellReturnValue = Shell("""C:\programdata\PC-DNC Pro Client\Cycle_time_pro.exe""" & """" _
+                    ShellReturnValue = Shell("""" & client_ulp_file & """ """ _
                                              & Form1.Client.Machine_list(Form1.MachineSelected - 1) & "|" & Form1.Server_scratchpad_directory & """", AppWinStyle.NormalFocus, False)
 
             End Select
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
 
     End Sub

@@ -143,7 +143,8 @@ Public Class Form1
     End Function
 
     Private Sub ClientShareDelete()
-        Shell("net share PC-DNC_Pro /delete /Y")
+        ' Waits, so that the share is gone before ClientShareEstablish creates it again.
+        Shell("net share PC-DNC_Pro /delete /Y", AppWinStyle.MinimizedFocus, True)
     End Sub
     ''' <summary>
     ''' ToInt32 of four random bytes may be negative; And Integer.MaxValue clears the sign bit. The
@@ -167,8 +168,9 @@ Public Class Form1
             TempPassword = TempPassword.Substring(0, 14)
         End If
 
-        ' Any existing DNCUSER is deleted before the account is added again.
-        Shell("net user DNCUSER /delete")
+        ' Any existing DNCUSER is deleted, and the delete waited for, before the account is added
+        ' again.
+        Shell("net user DNCUSER /delete", AppWinStyle.MinimizedFocus, True)
         Shell("net user DNCUSER " & TempPassword & " /ADD")
         Return TempPassword
     End Function
@@ -751,6 +753,8 @@ Public Class Form1
         Label1.Text = Client.Caption(77)
         Label2.Text = ""
         LogOff_timer.Enabled = False
+        ' No function is dispatched while logged off; LogOn starts Timer1 again.
+        Timer1.Enabled = False
         logonElapsedtime = 0
         Hide_functions()
         LockControls = True

@@ -47,7 +47,7 @@ Partial Public Class Manage_files_form
         Form1.SubMenuShown = True
         Machine_index = MachineSelected
         MachineNameSelected = Form1.Client.Machine_list(Machine_index)
-        Me.Text = Manage_files_captions(0) & MachineNameSelected
+        Me.Text = Form1.Caption(390) & MachineNameSelected
         For i = 0 To 20
             ' Captions 0 to 20 come from Form1.Caption 390 to 410. The context menu dispatch
             ' depends on captions 15 to 19, 23 and 31.
@@ -636,8 +636,8 @@ Partial Public Class Manage_files_form
                     If ListView1.Items(Counter).Selected Then
                         Task = SelectedPath & "\" & ListView1.Items(Counter).Text
                         ' The shell confirmation dialog is shown, and the file goes to the recycle
-                        ' bin rather than being removed outright.
-                        My.Computer.FileSystem.DeleteFile(Task, Microsoft.VisualBasic.FileIO.UIOption.AllDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
+                        ' bin rather than being removed outright. A No there leaves the file.
+                        My.Computer.FileSystem.DeleteFile(Task, Microsoft.VisualBasic.FileIO.UIOption.AllDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin, Microsoft.VisualBasic.FileIO.UICancelOption.DoNothing)
                     End If
                 Next
                 fill_file_listbox2(SelectedPath)
@@ -760,6 +760,7 @@ Partial Public Class Manage_files_form
                 Tool_break(0, Index) = 0
                 Tool_break(1, Index) = 0
             Next Index
+            ToolBreakIndex = 0
 
         Else
             RichTextBox1.ReadOnly = True
@@ -990,8 +991,9 @@ Partial Public Class Manage_files_form
                 ' returns only up to the end of the text when the length runs past it.
                 start_num = Mid(RichTextBox1.Text, Tool_break(0, Index) + 1, Tool_break(1, Index))
                 ' RichTextBox text separates lines with vbLf alone. A section that stops mid-line
-                ' gets a line feed here, so the next section starts on its own line.
-                If Mid(start_num, Len(start_num), 1) <> vbLf Then start_num = start_num & vbLf
+                ' gets a line feed here, so the next section starts on its own line. An empty
+                ' section adds nothing.
+                If start_num <> "" AndAlso Mid(start_num, Len(start_num), 1) <> vbLf Then start_num = start_num & vbLf
                 Converted_File = Converted_File & start_num
             Next
             For Index As Integer = 0 To 4096

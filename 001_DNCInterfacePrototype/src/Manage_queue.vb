@@ -55,10 +55,9 @@ Public Class Manage_queue
             Fname = Form1.Client.Queue(MachineSelected, A)
             TempQueue(A) = Fname
             If Fname <> "" Then
-                ListView1.Items.Add(Base_Filename(Fname))
-                ' Items(A) is the row just added only while the non-empty slots run from 0 without
-                ' gaps.
-                ListView1.Items(A).SubItems.Add(Directory_of(Fname))
+                ' Empty slots get no row, so the row just added is the last one, not Items(A).
+                Dim Item As ListViewItem = ListView1.Items.Add(Base_Filename(Fname))
+                Item.SubItems.Add(Directory_of(Fname))
                 ' The drip feed suffix is removed to find the real file for its date. "C:\NC\P1.nc
                 ' (DRIP FEED)" becomes "C:\NC\P1.nc". The suffix stays in the displayed name.
                 If InStr(Fname, " (DRIP FEED)") <> 0 Then
@@ -68,9 +67,9 @@ Public Class Manage_queue
                 End If
                 If File.Exists(Fname2) = True Then
                     dt = File.GetLastWriteTime(Fname2)
-                    ListView1.Items(A).SubItems.Add(CStr(dt))
+                    Item.SubItems.Add(CStr(dt))
                 Else
-                    ListView1.Items(A).SubItems.Add("(File does not exist)")
+                    Item.SubItems.Add("(File does not exist)")
                 End If
             End If
         Next
@@ -107,6 +106,15 @@ Public Class Manage_queue
         If ListView1.Items.Count = 2 Then
             If Sending Then
             End If
+        End If
+
+        ' Two or more rows: the buttons that fewer rows disabled are enabled again.
+        If ListView1.Items.Count > 1 Then
+            Button1.Enabled = True
+            Button2.Enabled = True
+            Button3.Enabled = True
+            Button4.Enabled = True
+            Button5.Enabled = True
         End If
 
     End Sub

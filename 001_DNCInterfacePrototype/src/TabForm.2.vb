@@ -181,8 +181,10 @@ Partial Public Class TabForm
                 End If
             End If
         Next
+        ' With no user listed there is nothing to show, and SetSelected(0) would throw on the
+        ' empty list.
+        If User_lst.Items.Count = 0 Then Exit Sub
         Break_down_string(Form1.Client.Users(0))
-        ' At least one user must have been listed, or SetSelected(0) throws on the empty list.
         User_lst.SetSelected(0, True)
 
     End Sub

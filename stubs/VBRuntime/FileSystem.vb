@@ -1,6 +1,7 @@
 ' Stand-in for the Visual Basic runtime's My.Computer.FileSystem in the program, compiled in by DNCInterfacePrototype.vbproj:
 ' under Mono, DeleteFile with a UIOption and a RecycleOption throws (it calls DeleteDirectory). Here DeleteFile asks before
-' deleting, as the shell's dialog does, and deletes the file; the other members forward to the runtime's own FileSystem.
+' deleting, as the shell's dialog does, and deletes the file; a No throws OperationCanceledException, as the runtime's does,
+' unless onUserCancel is DoNothing. The other members forward to the runtime's own FileSystem.
 Namespace My
     Partial Friend Class MyComputer
         Public Shadows ReadOnly Property FileSystem() As FileSystemStandIn
@@ -17,8 +18,12 @@ Namespace My
             Runtime = Proxy
         End Sub
 
-        Public Sub DeleteFile(ByVal file As String, ByVal showUI As FileIO.UIOption, ByVal recycle As FileIO.RecycleOption)
-            If MsgBox(file & vbCrLf & "Are you sure you want to permanently delete this file?", MsgBoxStyle.YesNo Or MsgBoxStyle.Exclamation, "Delete File") = MsgBoxResult.Yes Then IO.File.Delete(file)
+        Public Sub DeleteFile(ByVal file As String, ByVal showUI As FileIO.UIOption, ByVal recycle As FileIO.RecycleOption, Optional ByVal onUserCancel As FileIO.UICancelOption = FileIO.UICancelOption.ThrowException)
+            If MsgBox(file & vbCrLf & "Are you sure you want to permanently delete this file?", MsgBoxStyle.YesNo Or MsgBoxStyle.Exclamation, "Delete File") = MsgBoxResult.Yes Then
+                IO.File.Delete(file)
+            ElseIf onUserCancel = FileIO.UICancelOption.ThrowException Then
+                Throw New OperationCanceledException()
+            End If
         End Sub
 
         Public Function FileExists(ByVal file As String) As Boolean
