@@ -108,6 +108,44 @@ Public Class ConfigTests
     End Sub
 
     <Fact>
+    Public Sub AUserShownOnlyItsOwnMachinesChangesThemAndTheOthersAreKept()
+        Using Server As New StandIn("M1", "M2", "M3")
+            OnUiThread(Sub()
+                           Dim Main As Form1 = LogOn()
+                           Dim Tab As TabForm = OpenFunction(Of TabForm)(Main, Main.cmdConfig)
+                           Dim Name As Action(Of String) = Sub(Text) WhenShown("Machine_name_form", Sub(F)
+                                                                                                      CType(F, Machine_name_form).Name_txt.Text = Text
+                                                                                                      CType(F, Machine_name_form).OK_button.PerformClick()
+                                                                                                  End Sub)
+                           Tab.TabControl1.SelectedIndex = 6
+                           Tab.New_User_txt.Text = "Op"
+                           Tab.Command4.PerformClick()
+                           Tab.Password_txt.Text = "pw"
+                           Tab.Password2_txt.Text = "pw"
+                           Tab.Machine_lst.SetSelected(2, True)
+                           Tab.Machine_lst.SetSelected(3, True)
+                           Tab.Chk0.Checked = True
+                           Tab.Chk_abbreviate_list.Checked = True
+                           Tab.Command3.PerformClick()
+                           Main.Button1.PerformClick()
+                           AnswerLogon("Op", "pw")
+                           Main.Button1.PerformClick()
+                           Tab = OpenFunction(Of TabForm)(Main, Main.cmdConfig)
+                           Name("M4")
+                           Tab.Rename_machine_button.PerformClick()
+                           Assert.Equal({"M1", "M4", "M3"}, Lines(Server, "PC-DNC Plus IO device list"))
+                           Tab.IO_device_lst.SelectedItem = "M3"
+                           Answers.Enqueue("Yes")
+                           Tab.Delete_machine_button.PerformClick()
+                           Assert.Equal({"M1", "M4"}, Lines(Server, "PC-DNC Plus IO device list"))
+                           Name("M1")
+                           Tab.Add_machine_button.PerformClick()
+                           Assert.Equal({"M1", "M4"}, Lines(Server, "PC-DNC Plus IO device list"))
+                       End Sub)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub OneMachineIsBackedUpToANewFolderAndRestored()
         Using Server As New StandIn("M1", "M2")
             OnUiThread(Sub()
@@ -127,11 +165,13 @@ Public Class ConfigTests
                            Run(False)
                            Assert.True(IO.File.Exists(IO.Path.Combine(Folder, "Command list for M1")))
                            Assert.False(IO.File.Exists(IO.Path.Combine(Folder, "Command list for M2")))
+                           IO.File.AppendAllText(Server.Path("PC-DNC Plus IO device list"), "M3" & vbCrLf)
                            Tab.TextBox20.Text = "P"
                            Tab.Apply_button.PerformClick()
                            Run(True)
                            Assert.Equal("O", Lines(Server, "Command list for M1")(0))
                            Assert.Equal("O", Tab.TextBox20.Text)
+                           Assert.Equal({"M1", "M2", "M3"}, Lines(Server, "PC-DNC Plus IO device list"))
                            Assert.Equal({"This directory does not exist." & vbCrLf & "Do you want to create it?", "Backup function completed", "Restore function completed"}, Messages)
                        End Sub)
         End Using

@@ -8,6 +8,8 @@ Public Class ConnectTests
                            Client.AttemptToConnect("Test", Server.Share)
                            Assert.True(Client.Server.Connected)
                            Assert.Equal({"M1", "M2", ""}, Client.Machine_list.Take(3))
+                           Assert.Equal({IO.Path.Combine(Server.Share, "Files", "M1", "Send")}, Client.DirectoryInfo(0).SendDirectoriesList)
+                           Assert.Equal("*.*;*.BIN;*.MAZ", Client.DirectoryInfo(0).ExtensionFilter)
                            Assert.True(IO.File.Exists(Server.Path("Client 0 confirmation")))
                            Client.Disconnect()
                            Assert.False(Client.Server.Connected)

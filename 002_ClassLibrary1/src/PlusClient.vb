@@ -411,7 +411,7 @@ Public Class PlusClient
             'Make sure the machine does not have the same name 
             i = 0
             Do
-                If MachineName = Machine_list(i) Then
+                If MachineName = Full_Machine_list(i) Then
                     Machine_index = i
                     Exit Do
                 End If
@@ -489,7 +489,7 @@ Public Class PlusClient
             TempWriter = New System.IO.StreamWriter(fname1, False)
             i = 0
             Do
-                If Not (Machine_list(i) = "" Or Machine_list(i) = MachineName) Then TempWriter.WriteLine(Machine_list(i))
+                If Not (Full_Machine_list(i) = "" Or Full_Machine_list(i) = MachineName) Then TempWriter.WriteLine(Full_Machine_list(i))
                 i = i + 1
             Loop Until i > 128
             TempWriter.Close()
@@ -552,11 +552,11 @@ Public Class PlusClient
             TempWriter = New System.IO.StreamWriter(fname1, False)
             i = 0
             Do
-                If Machine_list(i) <> "" Then
-                    If Machine_list(i) = OldName Then
+                If Full_Machine_list(i) <> "" Then
+                    If Full_Machine_list(i) = OldName Then
                         TempWriter.WriteLine(NewName)
                     Else
-                        TempWriter.WriteLine(Machine_list(i))
+                        TempWriter.WriteLine(Full_Machine_list(i))
                     End If
                 End If
                 i = i + 1
@@ -1603,7 +1603,7 @@ Public Class PlusClient
                 If Security.MachineListShowsOnlyPermittedMachines = False Or Security.ShowAllMachines = True Then
                     Machine_list = Full_Machine_list
                 Else
-                    Machine_list = Security.PermittedMachineList
+                    Machine_list = Security.PermittedMachineList.Clone()
                 End If
 
             Else
@@ -2112,6 +2112,7 @@ Public Class PlusClient
 
             'Load the receive directory list into the array that clients will watch for changes
             data_index = 0
+            ReDim DirectoryInfo(Machine_index).ReceiveDirectoriesList(UBound(Split(TempDirs, ",")))
             i = InStr(TempDirs, ",")
             Do While i <> 0
                 DirectoryInfo(Machine_index).ReceiveDirectoriesList(data_index) = Microsoft.VisualBasic.Left(TempDirs, i - 1)
@@ -2123,6 +2124,7 @@ Public Class PlusClient
 
             'Load the send directory list into the array that clients will watch for changes
             data_index = 0
+            ReDim DirectoryInfo(Machine_index).SendDirectoriesList(UBound(Split(TxDirectories, ",")))
             i = InStr(TxDirectories, ",")
             Do While i <> 0
                 DirectoryInfo(Machine_index).SendDirectoriesList(data_index) = Microsoft.VisualBasic.Left(TxDirectories, i - 1)
@@ -2799,6 +2801,7 @@ Public Class PlusClient
 
 
         Catch ex As Exception
+            Timer2.Enabled = True
             Exit Sub
         End Try
 
@@ -3296,7 +3299,6 @@ Public Class PlusClient
                     fname = "C:\programdata\PC-DNC_Pro\Security.dta"
                     If Not System.IO.File.Exists(fname) Then
                         Security.SecurityFileIsValid = False
-                        Stop
                         Exit Sub
                     End If
                 End If
@@ -3793,7 +3795,7 @@ Public Class PlusClient
 
             CopyToFile = Server.Path & "\PC-DNC Plus IO device list"
             OriginalFile = Path & "\PC-DNC Plus IO device list"
-            If System.IO.File.Exists(OriginalFile) Then System.IO.File.Copy(OriginalFile, CopyToFile, True)
+            If MachineName = "All machines" And System.IO.File.Exists(OriginalFile) Then System.IO.File.Copy(OriginalFile, CopyToFile, True)
 
             'For ALL MACHINES only, also restore the security files
             If MachineName = "All machines" Then
@@ -3941,7 +3943,7 @@ Public Class PlusClient
             End If
 
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
             Exit Function
         End Try
     End Function
