@@ -9,6 +9,16 @@ Public Class ConfigTests
         Return IO.File.ReadAllLines(Server.Path(Name))
     End Function
 
+    ''' <summary>
+    ''' Gives Name, and OK, to Machine_name_form when it is next shown.
+    ''' </summary>
+    Private Sub AnswerMachineName(ByVal Name As String)
+        WhenShown("Machine_name_form", Sub(F)
+                                           CType(F, Machine_name_form).Name_txt.Text = Name
+                                           CType(F, Machine_name_form).OK_button.PerformClick()
+                                       End Sub)
+    End Sub
+
     <Fact>
     Public Sub ASettingOfEachKindIsAppliedAndTheRestKept()
         Using Server As New StandIn("M1", "M2")
@@ -79,10 +89,7 @@ Public Class ConfigTests
                            Tab.Add_machine_button.PerformClick()
                            Assert.Equal(Lines(Server, "Command list for M1"), Lines(Server, "Command list for M3"))
                            Assert.Equal("M3", Tab.IO_device_lst.Text)
-                           WhenShown("Machine_name_form", Sub(F)
-                                                              CType(F, Machine_name_form).Name_txt.Text = "M4"
-                                                              CType(F, Machine_name_form).OK_button.PerformClick()
-                                                          End Sub)
+                           AnswerMachineName("M4")
                            Tab.Rename_machine_button.PerformClick()
                            Assert.Equal({"M1", "M2", "M4"}, Lines(Server, "PC-DNC Plus IO device list"))
                            Assert.Equal("P", Lines(Server, "Command list for M4")(0))
@@ -113,10 +120,6 @@ Public Class ConfigTests
             OnUiThread(Sub()
                            Dim Main As Form1 = LogOn()
                            Dim Tab As TabForm = OpenFunction(Of TabForm)(Main, Main.cmdConfig)
-                           Dim Name As Action(Of String) = Sub(Text) WhenShown("Machine_name_form", Sub(F)
-                                                                                                      CType(F, Machine_name_form).Name_txt.Text = Text
-                                                                                                      CType(F, Machine_name_form).OK_button.PerformClick()
-                                                                                                  End Sub)
                            Tab.TabControl1.SelectedIndex = 6
                            Tab.New_User_txt.Text = "Op"
                            Tab.Command4.PerformClick()
@@ -131,14 +134,14 @@ Public Class ConfigTests
                            AnswerLogon("Op", "pw")
                            Main.Button1.PerformClick()
                            Tab = OpenFunction(Of TabForm)(Main, Main.cmdConfig)
-                           Name("M4")
+                           AnswerMachineName("M4")
                            Tab.Rename_machine_button.PerformClick()
                            Assert.Equal({"M1", "M4", "M3"}, Lines(Server, "PC-DNC Plus IO device list"))
                            Tab.IO_device_lst.SelectedItem = "M3"
                            Answers.Enqueue("Yes")
                            Tab.Delete_machine_button.PerformClick()
                            Assert.Equal({"M1", "M4"}, Lines(Server, "PC-DNC Plus IO device list"))
-                           Name("M1")
+                           AnswerMachineName("M1")
                            Tab.Add_machine_button.PerformClick()
                            Assert.Equal({"M1", "M4"}, Lines(Server, "PC-DNC Plus IO device list"))
                        End Sub)
