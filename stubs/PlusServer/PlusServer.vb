@@ -159,11 +159,19 @@ Module PlusServer
         Dim Cmd As String = Split(Line, " ")(0)
         Dim Target As String = Mid(Line, Len(Cmd) + 2)
         Dim Rx As String = ""
+        Dim Name As String = ""
         Dim Found As Boolean = False
 
         If Cmd = "reboot" Then
+            ' The client reads a message as soon as it appears, so each is written in a subfolder first and moved into place whole.
+            IO.Directory.CreateDirectory(F("Outgoing"))
             For Each File As String In IO.Directory.GetFiles(Share, "Client token *")
-                If Not File.EndsWith(" renewal") Then IO.File.WriteAllText(F("Message for client " & Mid(IO.Path.GetFileName(File), 14)), "Your PC-DNC Pro server is rebooting" & vbCrLf & "You must log on again when the server resumes")
+                If Not File.EndsWith(" renewal") Then
+                    Name = "Message for client " & Mid(IO.Path.GetFileName(File), 14)
+                    IO.File.WriteAllText(IO.Path.Combine(F("Outgoing"), Name), "Your PC-DNC Pro server is rebooting" & vbCrLf & "You must log on again when the server resumes")
+                    IO.File.Delete(F(Name))
+                    IO.File.Move(IO.Path.Combine(F("Outgoing"), Name), F(Name))
+                End If
             Next
             Exit Sub
         End If
