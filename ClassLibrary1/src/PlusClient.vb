@@ -292,11 +292,9 @@ Public Class PlusClient
         Dim fname As String
         Dim i As Integer
         Dim Machine_index As Integer
-        Dim lastline As String
         fname = ""
         i = 0
         Machine_index = -1
-        lastline = ""
 
         If Server.Connected = False Then
             RaiseEvent ExceptionThrown("", "", "Not connected to Plus Server")
@@ -710,11 +708,7 @@ Public Class PlusClient
         Dim fname As String
         Dim temp_string As String
         Dim trimmed_string As String
-        Dim i As Integer
-        Dim Machine_index As Integer
         fname = ""
-        i = 0
-        Machine_index = -1
         temp_string = ""
         trimmed_string = ""
 
@@ -743,11 +737,7 @@ Public Class PlusClient
     Public Function Get_Exception_log_text() As String
         Dim fname As String
         Dim temp_string As String
-        Dim i As Integer
-        Dim Machine_index As Integer
         fname = ""
-        i = 0
-        Machine_index = -1
         temp_string = ""
 
         If Server.Connected = False Then
@@ -1621,7 +1611,6 @@ Public Class PlusClient
     Private Sub Read_Serial_Configs(ByVal Machine As String)
         Dim fname As String
         Dim Temp_data As String = ""
-        Dim serial_index As UInt32 = 0
         Dim pos_index As UInt32 = 0
         fname = ""
 
@@ -1651,7 +1640,6 @@ Public Class PlusClient
 
     Private Sub Read_command_list(ByVal Machine As String)
         Dim fname, Temp_data As String
-        Dim index As Integer = 0
         fname = ""
         Temp_data = ""
         Dim pos_index As UInt32 = 0
@@ -1681,7 +1669,6 @@ Public Class PlusClient
 
     Private Sub Read_Directory_list(ByVal Machine As String)
         Dim fname, Temp_data As String
-        Dim index As Integer = 0
         Dim pos_index As Integer = 0
         fname = ""
         Temp_data = ""
@@ -2644,15 +2631,12 @@ Public Class PlusClient
 
     Private Sub QueueWatcher_Changed(ByVal sender As Object, ByVal e As System.IO.FileSystemEventArgs) Handles QueueWatcher.Changed
         Dim fname As String
-        Dim Temp_string As String
         Dim Machine_name As String
         Dim i As Integer
         Dim j As Integer
         Dim Machine_index As Integer
-        Dim qtemp(128) As String
         i = 0
         fname = ""
-        Temp_string = ""
         Machine_name = ""
         j = 0
         Machine_index = -1
@@ -2703,7 +2687,6 @@ Public Class PlusClient
         'Look for commands for individual COM ports and send
         'them on to the port
         Dim i As Integer = 0
-        Dim fname As String = ""
 
         Try
             Timer2.Enabled = False
@@ -2824,9 +2807,7 @@ Public Class PlusClient
     End Sub
 
     Private Sub Timer3_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer3.Tick
-        Dim fname As String
         Dim i As Integer
-        fname = ""
         i = 0
 
         Try
@@ -3147,20 +3128,15 @@ Public Class PlusClient
     End Sub
     Private Sub ActivityLogWatcher_Changed(ByVal sender As Object, ByVal e As System.IO.FileSystemEventArgs) Handles ActivityLogWatcher.Changed
         'Watch for changes in the Activity log
-        Dim fname As String
-        Dim Temp_string As String
         Dim Machine_name As String
         Dim j As Integer
         Dim Machine_index As Integer
-        fname = ""
-        Temp_string = ""
         Machine_name = ""
         j = 0
         Machine_index = -1
 
         Try
             ActivityLogWatcher.EnableRaisingEvents = False
-            fname = Server.Path & "\" & e.Name
             Machine_name = Mid(e.Name, 19, Len(e.Name))
 
             'Find the machine_index corresponding to the machine
@@ -3238,9 +3214,7 @@ Public Class PlusClient
 
     Private Sub DirectoryListWatcher_Changed(ByVal sender As Object, ByVal e As System.IO.FileSystemEventArgs) Handles DirectoryListWatcher.Changed
         'Watch for changes in the directory list and load into local arrays 
-        Dim fname As String
         Dim Machine_name As String
-        fname = ""
         Machine_name = ""
 
         Try
@@ -3266,14 +3240,12 @@ Public Class PlusClient
 
     Public Sub Read_UserNames(ByVal ServerLocation As String)
         Dim fname As String
-        Dim tempdata As String
         Dim i As Integer
         Dim j As Integer
         Dim t As String
         Dim f() As String
         Dim p() As String
         fname = ""
-        tempdata = ""
         i = 0
         j = 0
         t = ""
@@ -3404,12 +3376,12 @@ Public Class PlusClient
                 tempdata = "10"
             End If
             If Security.LogOffUserIfInactiveForMinutes > 0 Then
-                tempdata = tempdata & "|" & Trim(Str(CType(Security.LogOffUserIfInactiveForMinutes, Integer)))
+                tempdata = tempdata & "|" & Trim(Str(Security.LogOffUserIfInactiveForMinutes))
             Else
                 tempdata = tempdata & "|0"
             End If
             If Security.LogOffClientIfInactiveForMinutes > 0 Then
-                tempdata = tempdata & "[" & Trim(Str(CType(Security.LogOffClientIfInactiveForMinutes, Integer)))
+                tempdata = tempdata & "[" & Trim(Str(Security.LogOffClientIfInactiveForMinutes))
             Else
                 tempdata = tempdata & "[0"
             End If
@@ -3658,10 +3630,6 @@ Public Class PlusClient
     End Sub
 
     Public Function Backup_configurations(ByVal MachineName As String, ByVal Path As String) As Boolean
-        Dim fname As String
-        Dim ToFile As String
-        ToFile = ""
-        fname = ""
         Dim backup_machine_list(128) As String
         Dim i As Integer = 0
         Dim OriginalFile As String = ""
@@ -3728,9 +3696,7 @@ Public Class PlusClient
     End Function
 
     Public Function Restore_configurations(ByVal MachineName As String, ByVal Path As String) As Boolean
-        Dim fname As String
         Dim FromFile As String
-        fname = ""
         FromFile = ""
         Dim temp_string As String = ""
         Dim backup_machine_list(128) As String
