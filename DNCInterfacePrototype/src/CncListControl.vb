@@ -365,7 +365,6 @@ Public Class CncListControl
     Private Sub ContextMenuStrip1_ItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles ContextMenuStrip1.ItemClicked
 
         Dim client_ulp_file As String = Form1.Client_scratchpad_directory & "\Cycle_time_pro.exe"
-        Dim ShellReturnValue As Integer = 0
 
         Try
 
@@ -391,7 +390,7 @@ Public Class CncListControl
                     Form1.Client.ClearQueue(Form1.Client.Machine_list(Form1.MachineSelected - 1))
                     Form1.StatusChanged = Form1.MachineSelected - 1
                 Case Form1.Caption(26) 'tool timing command for monitoring process
-                    ShellReturnValue = Shell("""" & client_ulp_file & """ """ _
+                    Shell("""" & client_ulp_file & """ """ _
                                              & Form1.Client.Machine_list(Form1.MachineSelected - 1) & "|" & Form1.Server_scratchpad_directory & """", AppWinStyle.NormalFocus, False)
 
             End Select

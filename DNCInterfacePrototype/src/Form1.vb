@@ -69,15 +69,6 @@ Public Class Form1
     ''' not called.
     ''' </summary>
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        Dim DestinationDirectory As String = ""
-        Dim DestinationFilename As String = ""
-        Dim inputLine As String = ""
-        Dim newDirectory As String = ""
-        Dim TokenCount As Integer = 0
-        Dim TokenIndex As Integer = 0
-        Dim SourceDirectory As String = ""
-        Dim SourceFileName As String = ""
-        Dim path_name As String
         Try
             If Not IO.Directory.Exists(Client_scratchpad_directory) Then IO.Directory.CreateDirectory(Client_scratchpad_directory)
             LogOn()
@@ -187,7 +178,6 @@ Public Class Form1
     ''' below requires.
     ''' </summary>
     Private Sub cmdConfigClient_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdConfigClient.Click
-        Dim PWHolder As String
         Dim currentDomain As AppDomain = System.Threading.Thread.GetDomain()
         currentDomain.SetPrincipalPolicy(System.Security.Principal.PrincipalPolicy.WindowsPrincipal)
         Dim myPrincipal As System.Security.Principal.WindowsPrincipal = DirectCast(System.Threading.Thread.CurrentPrincipal, System.Security.Principal.WindowsPrincipal)
@@ -195,7 +185,7 @@ Public Class Form1
             MsgBox(Caption(503))
         Else
             ' The local account is set up before the share is created.
-            PWHolder = ClientUserEstablish()
+            ClientUserEstablish()
             ClientShareEstablish()
             MsgBox(Caption(504) & vbCrLf & Caption(505) & vbCrLf & vbCrLf & Caption(509) & My.Computer.Name)
         End If
@@ -360,7 +350,6 @@ Public Class Form1
         Static LastQueue(128) As String
         Dim Queue(128) As String
         Dim itm As New CncListControl.CncListItem
-        Dim updateit As CncListControl.CncListItem
         Dim Queuechanged As Boolean = False
 
         StatusChanged = -1
@@ -449,7 +438,6 @@ Public Class Form1
                 itm.MonitoringStatus = CncListControl.MonitoringStatusType.No_Monitoring
                 itm.CncName = Client.Machine_list(MachineIndex)
                 itm.QueueList = Queue
-                itm.MonitoringStatus = CncListControl.MonitoringStatusType.No_Monitoring
                 itm.Line2 = Portstatus
                 itm.Line3 = Machinestatus
                 itm.InfileCount = infiles
@@ -501,10 +489,8 @@ Public Class Form1
     ''' is left to LogMeOffTimer, which checks the flag every 1000 ms.
     ''' </summary>
     Private Sub Client_MessageToClient(ByVal Message As String) Handles Client.MessageToClient
-        Dim message_test_index As Integer = 0
         MsgBox(Message, , Caption(508))
-        message_test_index = InStr(Message, Caption(71))
-        If message_test_index <> 0 Then
+        If InStr(Message, Caption(71)) <> 0 Then
             LogMeOffPlease = True
         End If
     End Sub
@@ -551,10 +537,6 @@ Public Class Form1
     End Sub
 
     Private Sub Machine_select_timer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Machine_select_timer.Tick
-        If MachineSelected <> 0 Then
-            Dim temp_selection As Integer = 0
-            temp_selection = MachineSelected
-        End If
     End Sub
 
     ''' <summary>
@@ -774,13 +756,7 @@ Public Class Form1
     ''' empty SelectedServerPC ends the process.
     ''' </summary>
     Private Sub LogOn()
-        Dim BackSlash1 As String = ""
-        Dim BackSlash2 As String = ""
-        Dim token2 As Integer = 0
         Dim newServerpath As String
-        Dim newUserName As String = ""
-        Dim foldername As String = ""
-        Dim tagline As String = ""
         Try
             Me.Text = Client.Caption(79)
             Logon_form.ShowDialog()

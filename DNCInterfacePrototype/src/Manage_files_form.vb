@@ -295,7 +295,6 @@ Partial Public Class Manage_files_form
         Dim fileLastModifiedString As String
         Dim fileSizeString As String
         Dim fileLength As Long
-        Dim File_str As String = ""
         Dim begin_date As DateTime
         Dim filearray() As String
         ' Day and month are both 01, so this reads the same under day-first and month-first
@@ -416,10 +415,8 @@ Partial Public Class Manage_files_form
     End Sub
 
     Private Sub EditFiles()
-        Dim Temp_Machine_Num As Integer = 0
         Dim Index As Integer = 0
         Dim Temp_str As String = ""
-        Dim shellreturn As Integer = 0
         Dim End_of_Line As String = ""
         Dim FilesDirectory As String = ""
         Dim original_file As String = ""
@@ -448,9 +445,9 @@ Partial Public Class Manage_files_form
                 TempWriter = New StreamWriter(FilesDirectory & "\Files to edit", False)
                 TempWriter.WriteLine(End_of_Line)
                 TempWriter.Close()
-                shellreturn = Shell(FilesDirectory & "\" & Temp_str, AppWinStyle.NormalFocus)
+                Shell(FilesDirectory & "\" & Temp_str, AppWinStyle.NormalFocus)
             Else
-                shellreturn = Shell(FilesDirectory & "\" & Temp_str & " " & Chr(34) & original_file & Chr(34), AppWinStyle.MinimizedFocus)
+                Shell(FilesDirectory & "\" & Temp_str & " " & Chr(34) & original_file & Chr(34), AppWinStyle.MinimizedFocus)
             End If
         End If
     End Sub
@@ -501,7 +498,6 @@ Partial Public Class Manage_files_form
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Dim Index As Integer = 0
-        Dim Temp_str As String = ""
 
         For Index = 0 To ListView1.Items.Count - 1
             If ListView1.Items(Index).Selected Then
@@ -515,7 +511,6 @@ Partial Public Class Manage_files_form
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         Dim Index As Integer = 0
-        Dim Temp_str As String = ""
 
         For Index = 0 To ListView1.Items.Count - 1
             If ListView1.Items(Index).Selected Then
@@ -600,7 +595,6 @@ Partial Public Class Manage_files_form
         Dim Task As String = ""
         Dim Index As Integer = 0
         Dim Counter As Integer = 0
-        Dim SelectToDelete As Integer = 0
 
         ' Commands are matched by their displayed caption text. If two of these captions had the
         ' same text, only the first matching Case would run.
@@ -659,7 +653,6 @@ Partial Public Class Manage_files_form
                         Task = SelectedPath & "\" & ListView1.Items(Counter).Text
                         ' Rename opens only when exactly one item is selected, so Task holds that
                         ' item's path.
-                        SelectToDelete = Counter  'save the index so that i can select the item in the list box again when done renaming
                     End If
                 Next
                 Rename_file_form.Hide()
@@ -682,7 +675,6 @@ Partial Public Class Manage_files_form
     End Sub
     Private Sub ContextMenuStrip1_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip1.Opening
         Dim Counter As Integer = 0
-        Dim Selected_index As Integer = 0
 
         ContextMenuStrip1.Items(1).Enabled = False 'Paste
 

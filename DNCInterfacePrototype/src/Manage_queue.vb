@@ -193,7 +193,6 @@ Public Class Manage_queue
     End Sub
 
     Private Sub ListView1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListView1.Click
-        Dim A As Integer = 0
         If ListView1.Items(0).Selected = True AndAlso Sending Then
             MsgBox(Manage_queue_captions(11))
             If ListView1.Items.Count Then
@@ -315,7 +314,6 @@ Public Class Manage_queue
     ' timer 2 - tick updates form if anything changes
     Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
         Dim A As Integer = 0
-        Dim B As Integer = 0
         Dim Change_flag As Boolean = False
         Timer2.Enabled = False
         Try

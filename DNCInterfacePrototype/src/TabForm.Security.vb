@@ -59,8 +59,6 @@ Partial Public Class TabForm
         Dim Machine As String = ""
         Dim TabMode As TabSizeMode
         Dim MaxMachines As Integer
-        Const MaxConfigs As Int16 = 256
-        Dim Machines(MaxConfigs) As String
         ' This flag is cleared again when the form closes.
         Form1.SubMenuShown = True
 
