@@ -10,7 +10,7 @@ Public Class CncListControl
     Event ItemSelected(ByVal selectedIndex As Integer, ByVal selectedItem As CncListItem)
     Event ItemDoubleClick(ByVal selectedIndex As Integer, ByVal selectedItem As CncListItem)
     Private internalFilterString As String = ""
-    Private internalBackgroundColor, internalForegroundColor As Brush
+    Private internalBackgroundColor, internalSelectedColor As Brush
     ' The fonts of an item's text, made once and used by every draw.
     Private ReadOnly NameFont As New Font(FontFamily.GenericSansSerif, 16, FontStyle.Bold)
     Private ReadOnly LineFont As New Font(FontFamily.GenericSansSerif, 8, FontStyle.Regular)
@@ -78,10 +78,10 @@ Public Class CncListControl
     End Property
     Public Property ListSelectedColor() As Brush
         Get
-            Return Me.internalForegroundColor
+            Return Me.internalSelectedColor
         End Get
         Set(ByVal colorValue As Brush)
-            Me.internalForegroundColor = colorValue
+            Me.internalSelectedColor = colorValue
         End Set
     End Property
 
@@ -257,7 +257,7 @@ Public Class CncListControl
         ' ListSelectedColor has no default, so it must be set before any item is drawn selected.
         ' Filling with a Nothing brush throws.
         If (e.State And DrawItemState.Selected) = DrawItemState.Selected Then
-            e.Graphics.FillRectangle(Me.internalForegroundColor, New Rectangle(e.Bounds.Left, e.Bounds.Top, e.Bounds.Width, e.Bounds.Height))
+            e.Graphics.FillRectangle(Me.internalSelectedColor, New Rectangle(e.Bounds.Left, e.Bounds.Top, e.Bounds.Width, e.Bounds.Height))
             ' Three nested one-pixel rectangles form a 3-pixel black border inside the item
             ' bounds.
             e.Graphics.DrawRectangle(Pens.Black, New Rectangle(e.Bounds.Left + 2, e.Bounds.Top + 2, e.Bounds.Width - 4, e.Bounds.Height - 5))

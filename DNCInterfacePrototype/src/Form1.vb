@@ -521,7 +521,7 @@ Public Class Form1
         End If
     End Sub
 
-    Private Sub Timer3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Status_changed_timer.Tick
+    Private Sub Status_changed_timer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Status_changed_timer.Tick
         Dim Token As Integer
         If Not (StatusChanged = -1) Then
             Update_treeview_item(StatusChanged)
@@ -553,7 +553,7 @@ Public Class Form1
     ''' Manage queue, and 0 means none. Disabling and then re-enabling the timer restarts its
     ''' countdown.
     ''' </summary>
-    Private Sub cmdSend_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSend.Click
+    Private Sub cmdSend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSend.Click
         Dim temp_select_holder As Integer
         temp_select_holder = FunctionSelected
         If Not LockControls Then
@@ -575,7 +575,7 @@ Public Class Form1
             End Select
         End If
     End Sub
-    Private Sub cmdReceive_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdReceive.Click
+    Private Sub cmdReceive_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdReceive.Click
         Dim temp_select_holder As Integer
         temp_select_holder = FunctionSelected
         If LockControls = False Then
@@ -597,7 +597,7 @@ Public Class Form1
             End Select
         End If
     End Sub
-    Private Sub cmdManageFiles_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdManageFiles.Click
+    Private Sub cmdManageFiles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdManageFiles.Click
         Dim temp_select_holder As Integer
         temp_select_holder = FunctionSelected
         If LockControls = False Then
@@ -619,7 +619,7 @@ Public Class Form1
             End Select
         End If
     End Sub
-    Private Sub cmdDiagnostics_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDiagnostics.Click
+    Private Sub cmdDiagnostics_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDiagnostics.Click
         Dim temp_select_holder As Integer
         temp_select_holder = FunctionSelected
         FunctionSelected = 4
@@ -640,7 +640,7 @@ Public Class Form1
                 CmdManageQueue.BackgroundImage = imageListMenu.Images.Item("ManageQueueOff.jpg")
         End Select
     End Sub
-    Private Sub cmdConfig_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdConfig.Click
+    Private Sub cmdConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdConfig.Click
         Dim temp_select_holder As Integer
         temp_select_holder = FunctionSelected
         FunctionSelected = 5
@@ -660,7 +660,7 @@ Public Class Form1
                 CmdManageQueue.BackgroundImage = imageListMenu.Images.Item("ManageQueueOff.jpg")
         End Select
     End Sub
-    Private Sub CmdManageQueue_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdManageQueue.Click
+    Private Sub CmdManageQueue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdManageQueue.Click
         Dim temp_select_holder As Integer
         temp_select_holder = FunctionSelected
         If LockControls = False Then

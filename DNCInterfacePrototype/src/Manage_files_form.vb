@@ -417,7 +417,7 @@ Partial Public Class Manage_files_form
     Private Sub EditFiles()
         Dim Index As Integer = 0
         Dim Temp_str As String = ""
-        Dim End_of_Line As String = ""
+        Dim File_list As String = ""
         Dim FilesDirectory As String = ""
         Dim original_file As String = ""
         Dim Reader As StreamReader
@@ -427,12 +427,12 @@ Partial Public Class Manage_files_form
                 If original_file = "" Then
                     original_file = Displayed_path & "\" & ListView1.Items(Index).Text
                 End If
-                End_of_Line = End_of_Line & Displayed_path & "\" & ListView1.Items(Index).Text & vbCrLf
+                File_list = File_list & Displayed_path & "\" & ListView1.Items(Index).Text & vbCrLf
             End If
         Next Index
 
         ' Nothing is selected, so no editor is started.
-        If End_of_Line = "" Then Exit Sub
+        If File_list = "" Then Exit Sub
 
         If File.Exists(Form1.Client_scratchpad_directory & "\EditorInfo") Then
             Reader = New StreamReader(Form1.Client_scratchpad_directory & "\EditorInfo")
@@ -443,7 +443,7 @@ Partial Public Class Manage_files_form
             ' program gets only the first selected file, quoted, on its command line.
             If UCase(Temp_str) = "EDITOR.EXE" Then
                 TempWriter = New StreamWriter(FilesDirectory & "\Files to edit", False)
-                TempWriter.WriteLine(End_of_Line)
+                TempWriter.WriteLine(File_list)
                 TempWriter.Close()
                 Shell(FilesDirectory & "\" & Temp_str, AppWinStyle.NormalFocus)
             Else
@@ -944,7 +944,7 @@ Partial Public Class Manage_files_form
 
     Private Sub ToolStripStatusLabel6_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripStatusLabel6.Click
         Dim Converted_File As String = ""
-        Dim start_num As String = ""
+        Dim Section As String = ""
 
         JustSearched = False
         ' Done works in two stages. The first click replaces the preview with the kept sections
@@ -981,12 +981,12 @@ Partial Public Class Manage_files_form
                 ' Mid is 1-based and SelectionStart is 0-based, hence the +1. For example, start
                 ' 10 and length 5 give Mid(text, 11, 5), the characters at positions 10 to 14. Mid
                 ' returns only up to the end of the text when the length runs past it.
-                start_num = Mid(RichTextBox1.Text, Tool_break(0, Index) + 1, Tool_break(1, Index))
+                Section = Mid(RichTextBox1.Text, Tool_break(0, Index) + 1, Tool_break(1, Index))
                 ' RichTextBox text separates lines with vbLf alone. A section that stops mid-line
                 ' gets a line feed here, so the next section starts on its own line. An empty
                 ' section adds nothing.
-                If start_num <> "" AndAlso Mid(start_num, Len(start_num), 1) <> vbLf Then start_num = start_num & vbLf
-                Converted_File = Converted_File & start_num
+                If Section <> "" AndAlso Mid(Section, Len(Section), 1) <> vbLf Then Section = Section & vbLf
+                Converted_File = Converted_File & Section
             Next
             For Index As Integer = 0 To 4096
                 Tool_break(0, Index) = 0

@@ -58,7 +58,7 @@ Partial Public Class TabForm
     Private Sub TabForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim Machine As String = ""
         Dim TabMode As TabSizeMode
-        Dim MaxMachines As Integer
+        Dim Token As Integer
         ' This flag is cleared again when the form closes.
         Form1.SubMenuShown = True
 
@@ -69,15 +69,15 @@ Partial Public Class TabForm
             .SelectTab(0)
             Load_captions()
             ' Entries 0 to 128 of Machine_list are read, and empty names are skipped.
-            For MaxMachines = 0 To 128
-                If Form1.Client.Machine_list(MaxMachines) <> "" Then IO_device_lst.Items.Add(Form1.Client.Machine_list(MaxMachines))
-            Next MaxMachines
+            For Token = 0 To 128
+                If Form1.Client.Machine_list(Token) <> "" Then IO_device_lst.Items.Add(Form1.Client.Machine_list(Token))
+            Next Token
             IO_device_lst.SelectedIndex = Machineselected
-            For MaxMachines = 0 To 255
+            For Token = 0 To 255
                 ' Str puts a leading space before positive numbers, which Trim removes, so 4
                 ' becomes "COM5" rather than "COM 5". The list runs COM1 to COM256.
-                COM_lst.Items.Add("COM" & Trim(Str(MaxMachines + 1)))
-            Next MaxMachines
+                COM_lst.Items.Add("COM" & Trim(Str(Token + 1)))
+            Next Token
 
             ' Rates are stored as Integers, fastest first.
             Baud_lst.Items.Add(115200)
@@ -149,24 +149,24 @@ Partial Public Class TabForm
         ' "All machines" takes index 0, so each entry here sits one index above the same machine
         ' in IO_device_lst.
         Machine_lst.Items.Add("All machines")
-        For MaxMachines = 0 To 128
-            Machine = Form1.Client.Machine_list(MaxMachines)
+        For Token = 0 To 128
+            Machine = Form1.Client.Machine_list(Token)
             If Machine <> "" Then Machine_lst.Items.Add(Machine)
-        Next MaxMachines
+        Next Token
 
         Load_Security_settings()
 
     End Sub
 
     Private Sub Load_Security_settings()
-        Dim Loop_constant As Integer
+        Dim Token As Integer
         Dim Temp_string As String = ""
         Dim Temp_count As Integer = 0
 
         Load_security_captions()
         If Not Form1.Client.Security.AllFunctionsPermitted Then Exit Sub
-        For Loop_constant = 0 To 128
-            Temp_string = Form1.Client.Users(Loop_constant)
+        For Token = 0 To 128
+            Temp_string = Form1.Client.Users(Token)
 
             If Temp_string <> "" Then
                 ' Only entries containing "|" are listed, under the text before the first bar; for
@@ -196,10 +196,10 @@ Partial Public Class TabForm
 
     Private Sub Load_security_captions()
         Dim Texts() As Control = {Label89, Label90, Label91, Label92, Label93, Label94, Chk_log_off, Label95, Chk_disconnect_client, Label96, Chk_abbreviate_list, Chk_blank_list, Command1, Command2, Command3, Command4, Command5, GroupBox12, Chk0, Chk1, Chk2, Chk3, Chk4, Chk11, Chk5, Chk12, Chk6, Chk7, Chk8, Chk10, Chk9, Chk13, Chk14}
-        Dim Loop_constant As Integer
+        Dim Token As Integer
 
-        For Loop_constant = 0 To 32
-            Texts(Loop_constant).Text = Form1.Caption(590 + Loop_constant)
+        For Token = 0 To 32
+            Texts(Token).Text = Form1.Caption(590 + Token)
         Next
         Chk_all.Text = Form1.Caption(622)
         If Not Form1.Client.Security.AllFunctionsPermitted Then
@@ -217,18 +217,18 @@ Partial Public Class TabForm
         Dim Parts() As String = Split(User, "|")
         Dim Boxes() As CheckBox = Permission_boxes()
         Dim Permissions As Integer = 0
-        Dim Loop_constant As Integer
+        Dim Token As Integer
 
         Showing_user = True
         Password_txt.Text = Parts(1)
         Password2_txt.Text = Parts(1)
         Machine_lst.ClearSelected()
-        For Loop_constant = 2 To UBound(Parts) - 3
-            If Machine_lst.Items.Contains(Parts(Loop_constant)) Then Machine_lst.SetSelected(Machine_lst.Items.IndexOf(Parts(Loop_constant)), True)
+        For Token = 2 To UBound(Parts) - 3
+            If Machine_lst.Items.Contains(Parts(Token)) Then Machine_lst.SetSelected(Machine_lst.Items.IndexOf(Parts(Token)), True)
         Next
         Permissions = Val(Parts(UBound(Parts) - 1)) + Val(Parts(UBound(Parts))) * 256
-        For Loop_constant = 0 To 14
-            Boxes(Loop_constant).Checked = (Permissions And (1 << Loop_constant)) <> 0
+        For Token = 0 To 14
+            Boxes(Token).Checked = (Permissions And (1 << Token)) <> 0
         Next
         Chk_all.Checked = Chk14.Checked
         If Not SecurityChangeMade Then
@@ -249,7 +249,7 @@ Partial Public Class TabForm
         Dim Machines As String = ""
         Dim Boxes() As CheckBox = Permission_boxes()
         Dim Permissions As Integer = 0
-        Dim Loop_constant As Integer
+        Dim Token As Integer
 
         If Password_txt.Text <> Password2_txt.Text Then
             MsgBox(Form1.Caption(550))
@@ -259,19 +259,19 @@ Partial Public Class TabForm
             Machines = Machines & "|" & Item
         Next
         If Machine_lst.GetSelected(0) Then Machines = "|All machines"
-        For Loop_constant = 0 To 14
-            If Boxes(Loop_constant).Checked Then Permissions = Permissions + (1 << Loop_constant)
+        For Token = 0 To 14
+            If Boxes(Token).Checked Then Permissions = Permissions + (1 << Token)
         Next
         Users(Shown_user) = User_lst.Items(Shown_user) & "|" & Password_txt.Text & "|" & Mid(Machines, 2) & "||" & (Permissions And 255) & "|" & (Permissions >> 8)
         Return True
     End Function
 
     Private Function Apply_security() As Boolean
-        Dim Loop_constant As Integer
+        Dim Token As Integer
 
         If Shown_user >= 0 AndAlso Not Store_shown_user() Then Return False
-        For Loop_constant = 0 To 256
-            Form1.Client.Users(Loop_constant) = Users(Loop_constant)
+        For Token = 0 To 256
+            Form1.Client.Users(Token) = Users(Token)
         Next
         With Form1.Client.Security
             .MaxSizeOfSecurityLogBytes = Val(Max_size_txt.Text) * 1024
@@ -352,11 +352,11 @@ Partial Public Class TabForm
 
     Private Sub Command5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command5.Click
         Dim Index As Integer = User_lst.SelectedIndex
-        Dim Loop_constant As Integer
+        Dim Token As Integer
 
         If Index < 0 Then Exit Sub
-        For Loop_constant = Index To 255
-            Users(Loop_constant) = Users(Loop_constant + 1)
+        For Token = Index To 255
+            Users(Token) = Users(Token + 1)
         Next
         Users(256) = ""
         Shown_user = -1
